@@ -1,0 +1,6 @@
+Namespace WELDATIA
+Partial Class AboutBuildingWorkPage
+    Inherits WorkPageFormBase
+
+End Class
+End Namespace

@@ -1,0 +1,82 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents txtSekShikakuNo_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label281 As System.Windows.Forms.Label
+    Friend WithEvents Label282 As System.Windows.Forms.Label
+    Friend WithEvents Label283 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label284 As System.Windows.Forms.Label
+    Friend WithEvents Label497 As System.Windows.Forms.Label
+    Friend WithEvents Label496 As System.Windows.Forms.Label
+    Friend WithEvents pnlSek4 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekClear4 As System.Windows.Forms.Button
+    Friend WithEvents btnSekSave4 As System.Windows.Forms.Button
+    Friend WithEvents btnSekRef4 As System.Windows.Forms.Button
+    Friend WithEvents Label251 As System.Windows.Forms.Label
+    Friend WithEvents Label252 As System.Windows.Forms.Label
+    Friend WithEvents Label253 As System.Windows.Forms.Label
+    Friend WithEvents Label254 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_4_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekAdd_4_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label255 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_4_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label256 As System.Windows.Forms.Label
+    Friend WithEvents Label261 As System.Windows.Forms.Label
+    Friend WithEvents txtSekName_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label262 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label263 As System.Windows.Forms.Label
+    Friend WithEvents txtSekShikakuNo_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label264 As System.Windows.Forms.Label
+    Friend WithEvents Label265 As System.Windows.Forms.Label
+    Friend WithEvents Label266 As System.Windows.Forms.Label
+    Friend WithEvents Label267 As System.Windows.Forms.Label
+    Friend WithEvents pnlSek3 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekClear3 As System.Windows.Forms.Button
+    Friend WithEvents btnSekSave3 As System.Windows.Forms.Button
+    Friend WithEvents btnSekRef3 As System.Windows.Forms.Button
+    Friend WithEvents Label234 As System.Windows.Forms.Label
+    Friend WithEvents Label235 As System.Windows.Forms.Label
+    Friend WithEvents Label236 As System.Windows.Forms.Label
+    Friend WithEvents Label237 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_3_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekAdd_3_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label238 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_3_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label239 As System.Windows.Forms.Label
+    Friend WithEvents Label244 As System.Windows.Forms.Label
+    Friend WithEvents txtSekName_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label245 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label246 As System.Windows.Forms.Label
+    Friend WithEvents txtSekShikakuNo_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label247 As System.Windows.Forms.Label
+    Friend WithEvents Label248 As System.Windows.Forms.Label
+    Friend WithEvents Label249 As System.Windows.Forms.Label
+    Friend WithEvents Label250 As System.Windows.Forms.Label
+    Friend WithEvents Label495 As System.Windows.Forms.Label
+    Friend WithEvents Label494 As System.Windows.Forms.Label
+    Friend WithEvents pnlSek2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekClear2 As System.Windows.Forms.Button
+    Friend WithEvents btnSekSave2 As System.Windows.Forms.Button
+    Friend WithEvents btnSekRef2 As System.Windows.Forms.Button
+    Friend WithEvents Label217 As System.Windows.Forms.Label
+    Friend WithEvents Label218 As System.Windows.Forms.Label
+    Friend WithEvents Label219 As System.Windows.Forms.Label
+    Friend WithEvents Label220 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_2_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekAdd_2_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label221 As System.Windows.Forms.Label
+    Friend WithEvents txtSekAdd_2_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label222 As System.Windows.Forms.Label
+    Friend WithEvents Label227 As System.Windows.Forms.Label
+    Friend WithEvents txtSekName_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label228 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label229 As System.Windows.Forms.Label
+    Friend WithEvents txtSekShikakuNo_2 As System.Windows.Forms.TextBox
+
+End Class
+End Namespace

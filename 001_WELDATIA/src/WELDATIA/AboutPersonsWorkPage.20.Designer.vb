@@ -1,0 +1,80 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WorkPageFormBase
+
+    Friend WithEvents btnSekouSave4 As System.Windows.Forms.Button
+    Friend WithEvents btnSekouRef4 As System.Windows.Forms.Button
+    Friend WithEvents Label406 As System.Windows.Forms.Label
+    Friend WithEvents Label407 As System.Windows.Forms.Label
+    Friend WithEvents Label408 As System.Windows.Forms.Label
+    Friend WithEvents Label409 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_4_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouAdd_4_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label410 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_4_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label411 As System.Windows.Forms.Label
+    Friend WithEvents Label412 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouKyokaNo_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label413 As System.Windows.Forms.Label
+    Friend WithEvents Label414 As System.Windows.Forms.Label
+    Friend WithEvents Label415 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label416 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouComp_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label417 As System.Windows.Forms.Label
+    Friend WithEvents pnlSekou3 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekouClear3 As System.Windows.Forms.Button
+    Friend WithEvents btnSekouSave3 As System.Windows.Forms.Button
+    Friend WithEvents Label394 As System.Windows.Forms.Label
+    Friend WithEvents btnSekouRef3 As System.Windows.Forms.Button
+    Friend WithEvents Label395 As System.Windows.Forms.Label
+    Friend WithEvents Label396 As System.Windows.Forms.Label
+    Friend WithEvents Label397 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_3_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouAdd_3_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label398 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_3_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label399 As System.Windows.Forms.Label
+    Friend WithEvents Label400 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouKyokaNo_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label401 As System.Windows.Forms.Label
+    Friend WithEvents Label402 As System.Windows.Forms.Label
+    Friend WithEvents Label403 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label404 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouComp_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label405 As System.Windows.Forms.Label
+    Friend WithEvents Label505 As System.Windows.Forms.Label
+    Friend WithEvents Label504 As System.Windows.Forms.Label
+    Friend WithEvents pnlSekou2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekouClear2 As System.Windows.Forms.Button
+    Friend WithEvents btnSekouSave2 As System.Windows.Forms.Button
+    Friend WithEvents btnSekouRef2 As System.Windows.Forms.Button
+    Friend WithEvents Label382 As System.Windows.Forms.Label
+    Friend WithEvents Label383 As System.Windows.Forms.Label
+    Friend WithEvents Label384 As System.Windows.Forms.Label
+    Friend WithEvents Label385 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_2_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouAdd_2_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label386 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouAdd_2_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label387 As System.Windows.Forms.Label
+    Friend WithEvents Label388 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouKyokaNo_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label389 As System.Windows.Forms.Label
+    Friend WithEvents Label390 As System.Windows.Forms.Label
+    Friend WithEvents Label391 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label392 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouComp_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label393 As System.Windows.Forms.Label
+    Friend WithEvents pnlSekou1 As System.Windows.Forms.Panel
+    Friend WithEvents btnSekouClear1 As System.Windows.Forms.Button
+    Friend WithEvents btnSekouSave1 As System.Windows.Forms.Button
+    Friend WithEvents Label370 As System.Windows.Forms.Label
+    Friend WithEvents btnSekouRef1 As System.Windows.Forms.Button
+    Friend WithEvents Label371 As System.Windows.Forms.Label
+    Friend WithEvents Label372 As System.Windows.Forms.Label
+
+End Class
+End Namespace

@@ -1,0 +1,83 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents btnIraRef3 As System.Windows.Forms.Button
+    Friend WithEvents Label671 As System.Windows.Forms.Label
+    Friend WithEvents Label672 As System.Windows.Forms.Label
+    Friend WithEvents Label673 As System.Windows.Forms.Label
+    Friend WithEvents Label674 As System.Windows.Forms.Label
+    Friend WithEvents Label675 As System.Windows.Forms.Label
+    Friend WithEvents Label676 As System.Windows.Forms.Label
+    Friend WithEvents Label677 As System.Windows.Forms.Label
+    Friend WithEvents Label678 As System.Windows.Forms.Label
+    Friend WithEvents txtIraAdd_3_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_3_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_3_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraComp_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label679 As System.Windows.Forms.Label
+    Friend WithEvents Label680 As System.Windows.Forms.Label
+    Friend WithEvents Panel24 As System.Windows.Forms.Panel
+    Friend WithEvents btnIraClear2 As System.Windows.Forms.Button
+    Friend WithEvents btnIraSave2 As System.Windows.Forms.Button
+    Friend WithEvents btnIraRef2 As System.Windows.Forms.Button
+    Friend WithEvents Label681 As System.Windows.Forms.Label
+    Friend WithEvents Label682 As System.Windows.Forms.Label
+    Friend WithEvents Label683 As System.Windows.Forms.Label
+    Friend WithEvents Label684 As System.Windows.Forms.Label
+    Friend WithEvents Label685 As System.Windows.Forms.Label
+    Friend WithEvents Label686 As System.Windows.Forms.Label
+    Friend WithEvents Label687 As System.Windows.Forms.Label
+    Friend WithEvents Label688 As System.Windows.Forms.Label
+    Friend WithEvents Label689 As System.Windows.Forms.Label
+    Friend WithEvents Label690 As System.Windows.Forms.Label
+    Friend WithEvents txtIraAdd_2_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_2_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_2_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraComp_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraComp_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label691 As System.Windows.Forms.Label
+    Friend WithEvents Label692 As System.Windows.Forms.Label
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Friend WithEvents btnIraClear1 As System.Windows.Forms.Button
+    Friend WithEvents btnIraSave1 As System.Windows.Forms.Button
+    Friend WithEvents Label693 As System.Windows.Forms.Label
+    Friend WithEvents btnIraRef1 As System.Windows.Forms.Button
+    Friend WithEvents Label694 As System.Windows.Forms.Label
+    Friend WithEvents Label695 As System.Windows.Forms.Label
+    Friend WithEvents Label696 As System.Windows.Forms.Label
+    Friend WithEvents Label697 As System.Windows.Forms.Label
+    Friend WithEvents Label698 As System.Windows.Forms.Label
+    Friend WithEvents Label699 As System.Windows.Forms.Label
+    Friend WithEvents Label700 As System.Windows.Forms.Label
+    Friend WithEvents Label701 As System.Windows.Forms.Label
+    Friend WithEvents Label702 As System.Windows.Forms.Label
+    Friend WithEvents txtIraAdd_1_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_1_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraAdd_1_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIraComp_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label703 As System.Windows.Forms.Label
+    Friend WithEvents txtShinTel_4 As TextBoxTelEx
+    Friend WithEvents cmbShinAdd_4_1 As ComboBoxEx
+    Friend WithEvents txtShinZip_4 As MaskedTextBoxEx
+    Friend WithEvents txtShinTel_3 As TextBoxTelEx
+    Friend WithEvents cmbShinAdd_3_1 As ComboBoxEx
+    Friend WithEvents txtShinZip_3 As MaskedTextBoxEx
+    Friend WithEvents txtShinTel_2 As TextBoxTelEx
+    Friend WithEvents cmbShinAdd_2_1 As ComboBoxEx
+    Friend WithEvents txtShinZip_2 As MaskedTextBoxEx
+    Friend WithEvents txtShinTel_1 As TextBoxTelEx
+    Friend WithEvents cmbShinAdd_1_1 As ComboBoxEx
+    Friend WithEvents txtShinZip_1 As MaskedTextBoxEx
+    Friend WithEvents txtKenTel_4 As TextBoxTelEx
+    Friend WithEvents cmbKenAdd_4_1 As ComboBoxEx
+
+End Class
+End Namespace

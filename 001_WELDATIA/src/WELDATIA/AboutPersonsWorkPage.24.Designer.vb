@@ -1,0 +1,73 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents cmbKanriAdd_1_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriZip_1 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekouKyoka_5 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouTel_5 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekouAdd_5_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouZip_5 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekouKyoka_4 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouTel_4 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekouAdd_4_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouZip_4 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekouKyoka_3 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouTel_3 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekouAdd_3_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouZip_3 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekouKyoka_2 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouTel_2 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekouAdd_2_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouZip_2 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekouKyoka_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouTel_1 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekouAdd_1_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekouZip_1 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraTel_5 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbIraAdd_5_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtIraZip_5 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraTel_4 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbIraAdd_4_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtIraZip_4 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraTel_3 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbIraAdd_3_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtIraZip_3 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraTel_2 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbIraAdd_2_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtIraZip_2 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraTel_1 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbIraAdd_1_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtIraZip_1 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtIraComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents _select_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _select_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents _select_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _select_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _iraSel5 As CheckBox
+    Friend WithEvents _iraSel4 As CheckBox
+    Friend WithEvents _iraSel3 As CheckBox
+    Friend WithEvents _iraSel2 As CheckBox
+    Friend WithEvents _iraSel1 As CheckBox
+    Friend WithEvents btnShinAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnShinAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnShinAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents btnShinAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents btnIraAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents btnIraAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnIraAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnIraAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents btnIraAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents txtComp_Kana_B1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtName_Kana_B1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblGaiShin5 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label134 As System.Windows.Forms.Label
+    Friend WithEvents pnlShin5 As System.Windows.Forms.Panel
+    Friend WithEvents btnShinAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents _select_5 As System.Windows.Forms.CheckBox
+End Class
+End Namespace

@@ -1,0 +1,82 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WorkPageFormBase
+
+    Friend WithEvents txtShinTel_5 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbShinAdd_5_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtShinZip_5 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtShinComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShinAdd_5_2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnShinClear5 As System.Windows.Forms.Button
+    Friend WithEvents btnShinSave5 As System.Windows.Forms.Button
+    Friend WithEvents Label135 As System.Windows.Forms.Label
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents Label137 As System.Windows.Forms.Label
+    Friend WithEvents txtShinAdd_5_4 As System.Windows.Forms.TextBox
+    Friend WithEvents btnShinRef5 As System.Windows.Forms.Button
+    Friend WithEvents Label138 As System.Windows.Forms.Label
+    Friend WithEvents txtShinAdd_5_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label139 As System.Windows.Forms.Label
+    Friend WithEvents Label140 As System.Windows.Forms.Label
+    Friend WithEvents Label141 As System.Windows.Forms.Label
+    Friend WithEvents txtShinName_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label142 As System.Windows.Forms.Label
+    Friend WithEvents txtShinName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label143 As System.Windows.Forms.Label
+    Friend WithEvents txtShinComp_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label144 As System.Windows.Forms.Label
+    Friend WithEvents lblGaiKen5 As System.Windows.Forms.Label
+    Friend WithEvents Label493 As System.Windows.Forms.Label
+    Friend WithEvents pnlKen5 As System.Windows.Forms.Panel
+    Friend WithEvents txtKenTel_5 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKenAdd_5_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtKenZip_5 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents btnDaiKenAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents txtKenComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents btnKenClear5 As System.Windows.Forms.Button
+    Friend WithEvents btnKenSave5 As System.Windows.Forms.Button
+    Friend WithEvents btnKenRef5 As System.Windows.Forms.Button
+    Friend WithEvents Label189 As System.Windows.Forms.Label
+    Friend WithEvents Label190 As System.Windows.Forms.Label
+    Friend WithEvents Label191 As System.Windows.Forms.Label
+    Friend WithEvents Label192 As System.Windows.Forms.Label
+    Friend WithEvents Label193 As System.Windows.Forms.Label
+    Friend WithEvents Label194 As System.Windows.Forms.Label
+    Friend WithEvents Label195 As System.Windows.Forms.Label
+    Friend WithEvents Label196 As System.Windows.Forms.Label
+    Friend WithEvents Label197 As System.Windows.Forms.Label
+    Friend WithEvents Label198 As System.Windows.Forms.Label
+    Friend WithEvents txtKenAdd_5_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_5_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_5_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenComp_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label199 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents txtSekName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label208 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents Label224 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label225 As System.Windows.Forms.Label
+    Friend WithEvents Label209 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label223 As System.Windows.Forms.Label
+
+End Class
+End Namespace

@@ -1,0 +1,74 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPage
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents Label241 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label242 As System.Windows.Forms.Label
+    Friend WithEvents Label226 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label240 As System.Windows.Forms.Label
+    Friend WithEvents Label243 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label257 As System.Windows.Forms.Label
+    Friend WithEvents Label258 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label259 As System.Windows.Forms.Label
+    Friend WithEvents btnDaiSekAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents txtBikouSek3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBikouSek2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnCopy3 As System.Windows.Forms.Button
+    Friend WithEvents chkRiyou5_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou4_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou2_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou1_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents rdoHojo0 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoHojo1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents chkRiyou3_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnCopy4 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents pnlKouzi As System.Windows.Forms.Panel
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents txtComp_Kana_K1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtName_Kana_K1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents cmbKyoka_K1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtTel_K1 As WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbAdd_K1_1 As WELDATIA.ComboBoxEx
+    Friend WithEvents txtZip_K1 As WELDATIA.MaskedTextBoxEx
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents txtAdd_K1_4 As System.Windows.Forms.TextBox
+    Friend WithEvents btnClear5 As System.Windows.Forms.Button
+    Friend WithEvents btnSave5 As System.Windows.Forms.Button
+    Friend WithEvents txtAdd_K1_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents btnRefer5 As System.Windows.Forms.Button
+    Friend WithEvents txtAdd_K1_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents txtKyokaNo_K1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtName_K1 As System.Windows.Forms.TextBox
+End Class
+End Namespace

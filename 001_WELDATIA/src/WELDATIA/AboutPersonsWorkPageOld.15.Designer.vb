@@ -1,0 +1,79 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPageOld
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents txtShinName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents txtShinComp_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents TabFukuKen As System.Windows.Forms.TabPage
+    Friend WithEvents pnlFukuKen As System.Windows.Forms.Panel
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents txtKenEtc3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenEtc2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenEtc1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblGaiKenEtc As System.Windows.Forms.Label
+    Friend WithEvents btnAllCopyKen As System.Windows.Forms.Button
+    Friend WithEvents lblGaiKen4 As System.Windows.Forms.Label
+    Friend WithEvents lblGaiKen3 As System.Windows.Forms.Label
+    Friend WithEvents lblGaiKen2 As System.Windows.Forms.Label
+    Friend WithEvents lblGaiKen1 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label492 As System.Windows.Forms.Label
+    Friend WithEvents Label491 As System.Windows.Forms.Label
+    Friend WithEvents pnlKen4 As System.Windows.Forms.Panel
+    Friend WithEvents btnDaiKenAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents txtKenComp_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents btnKenClear4 As System.Windows.Forms.Button
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents btnKenSave4 As System.Windows.Forms.Button
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents btnKenRef4 As System.Windows.Forms.Button
+    Friend WithEvents Label180 As System.Windows.Forms.Label
+    Friend WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents Label183 As System.Windows.Forms.Label
+    Friend WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents Label185 As System.Windows.Forms.Label
+    Friend WithEvents Label186 As System.Windows.Forms.Label
+    Friend WithEvents Label187 As System.Windows.Forms.Label
+    Friend WithEvents txtKenAdd_4_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_4_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_4_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenComp_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label188 As System.Windows.Forms.Label
+    Friend WithEvents pnlKen3 As System.Windows.Forms.Panel
+    Friend WithEvents btnDaiKenAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents txtKenComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents btnKenClear3 As System.Windows.Forms.Button
+    Friend WithEvents btnKenSave3 As System.Windows.Forms.Button
+    Friend WithEvents btnKenRef3 As System.Windows.Forms.Button
+    Friend WithEvents Label167 As System.Windows.Forms.Label
+    Friend WithEvents Label168 As System.Windows.Forms.Label
+    Friend WithEvents Label169 As System.Windows.Forms.Label
+    Friend WithEvents Label170 As System.Windows.Forms.Label
+    Friend WithEvents Label171 As System.Windows.Forms.Label
+    Friend WithEvents Label172 As System.Windows.Forms.Label
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents txtKenAdd_3_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_3_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_3_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenComp_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents Label490 As System.Windows.Forms.Label
+    Friend WithEvents pnlKen2 As System.Windows.Forms.Panel
+    Friend WithEvents btnDaiKenAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents txtKenAdd_2_2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnKenClear2 As System.Windows.Forms.Button
+    Friend WithEvents btnKenSave2 As System.Windows.Forms.Button
+
+End Class
+End Namespace

@@ -1,0 +1,74 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPageOld
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents txtKenZip_4 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtKenTel_3 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKenAdd_3_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKenZip_3 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtKenTel_2 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKenAdd_2_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKenZip_2 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents txtKenTel_1 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKenAdd_1_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKenZip_1 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekShikakuTouroku_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbSekShikaku_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekTel_5 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekAdd_5_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekZip_5 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekShikakuTouroku_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbSekShikaku_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekTel_4 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekAdd_4_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekZip_4 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekShikakuTouroku_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbSekShikaku_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekTel_3 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekAdd_3_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekZip_3 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekShikakuTouroku_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbSekShikaku_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekTel_2 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekAdd_2_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekZip_2 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbSekShikakuTouroku_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbSekShikaku_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekTel_1 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbSekAdd_1_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtSekZip_1 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbKanriShikakuTouroku_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriShikaku_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimuTouroku_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimu_5 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriTel_5 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKanriAdd_5_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriZip_5 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbKanriShikakuTouroku_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriShikaku_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimuTouroku_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimu_4 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriTel_4 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKanriAdd_4_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriZip_4 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbKanriShikakuTouroku_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriShikaku_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimuTouroku_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimu_3 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriTel_3 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKanriAdd_3_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriZip_3 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbKanriShikakuTouroku_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriShikaku_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimuTouroku_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimu_2 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriTel_2 As Global.WELDATIA.TextBoxTelEx
+    Friend WithEvents cmbKanriAdd_2_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriZip_2 As Global.WELDATIA.MaskedTextBoxEx
+    Friend WithEvents cmbKanriShikakuTouroku_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriShikaku_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimuTouroku_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents cmbKanriJimu_1 As Global.WELDATIA.ComboBoxEx
+    Friend WithEvents txtKanriTel_1 As Global.WELDATIA.TextBoxTelEx
+End Class
+End Namespace

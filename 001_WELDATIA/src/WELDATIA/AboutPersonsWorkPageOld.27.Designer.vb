@@ -1,0 +1,75 @@
+Namespace WELDATIA
+Partial Class AboutPersonsWorkPageOld
+    Inherits WELDATIA.WorkPageFormBase
+
+    Friend WithEvents Label198 As System.Windows.Forms.Label
+    Friend WithEvents txtKenAdd_5_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_5_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenAdd_5_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtKenComp_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label199 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents txtSekName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label208 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents Label224 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label225 As System.Windows.Forms.Label
+    Friend WithEvents Label209 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label223 As System.Windows.Forms.Label
+    Friend WithEvents Label241 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label242 As System.Windows.Forms.Label
+    Friend WithEvents Label226 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label240 As System.Windows.Forms.Label
+    Friend WithEvents Label243 As System.Windows.Forms.Label
+    Friend WithEvents txtSekouName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekouComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label257 As System.Windows.Forms.Label
+    Friend WithEvents Label258 As System.Windows.Forms.Label
+    Friend WithEvents txtSekComp_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSekName_K_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label259 As System.Windows.Forms.Label
+    Friend WithEvents btnDaiSekAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy1 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy5 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy4 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy3 As System.Windows.Forms.Button
+    Friend WithEvents btnDaiSekoAddCopy2 As System.Windows.Forms.Button
+    Friend WithEvents txtBikouSek3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBikouSek2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnCopy3 As System.Windows.Forms.Button
+    Friend WithEvents chkRiyou5_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou4_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou2_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRiyou1_A3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents rdoHojo0 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoHojo1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+End Class
+End Namespace

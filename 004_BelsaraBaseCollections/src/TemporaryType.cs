@@ -1,0 +1,13 @@
+using System.IO;
+
+namespace Belsara.BaseCollections
+{
+    /// <summary>
+    /// Kind of temporary entry a TemporaryFile stands for.
+    /// </summary>
+    public enum TemporaryType
+    {
+        File,
+        Folder
+    }
+}
