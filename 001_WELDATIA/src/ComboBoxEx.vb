@@ -1,4 +1,5 @@
 Imports System.Windows
+Namespace WELDATIA
 
 ''' <summary>
 ''' Drop-down whose selection the mouse wheel never changes.
@@ -15,3 +16,4 @@ Public Class ComboBoxEx : Inherits ComboBox
     End Sub
 
 End Class
+End Namespace

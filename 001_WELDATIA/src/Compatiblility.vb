@@ -94,7 +94,7 @@ Module Compatiblility
     End Function
 
 
-    Public Sub checkIniFolder(ByVal root As Root)
+    Public Sub checkIniFolder(ByVal root As WELDATIA.Root)
         ' m_strIniPath is a directory, so this test is always True and CreateDirectory runs on
         ' every call. CreateDirectory does nothing if the folder already exists.
         If Not fileExists(m_strIniPath) Then

@@ -1,3 +1,4 @@
+Namespace WELDATIA
 ''' <summary>
 ''' マスクテキストボックス拡張クラス
 ''' </summary>
@@ -11,3 +12,4 @@ Public Class MaskedTextBoxEx
     End Sub
 
 End Class
+End Namespace

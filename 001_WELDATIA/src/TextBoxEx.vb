@@ -1,3 +1,4 @@
+Namespace WELDATIA
 ''' <summary>
 ''' テキストボックス拡張クラス　
 ''' </summary>
@@ -143,3 +144,4 @@ Public Class TextBoxEx
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace WELDATIA
 ''' <summary>
 ''' 電話番号用テキストボックス
 ''' </summary>
@@ -29,3 +30,4 @@ Public Class TextBoxTelEx
     End Sub
 
 End Class
+End Namespace

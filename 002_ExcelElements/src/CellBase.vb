@@ -9,6 +9,11 @@ Imports Belsara.Utilitys
 Public Class CellBase
     Implements IDisposable
 
+    ''' <summary>DataKey values with a meaning of their own: 0 means the cell holds no data.</summary>
+    Public Enum KeyType As Integer
+        UNDEFINED = 0
+    End Enum
+
 #Region "変数"
     Protected _cellType As ExcelCellTypes = ExcelCellTypes.None
 #End Region

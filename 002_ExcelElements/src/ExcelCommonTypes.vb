@@ -23,6 +23,10 @@ Public Enum ExcelCellTypes As Integer
     ComboBox = 3
     DatePicker = 4
     FrameLabel = 5
+    ''' <summary>The text box as the PDF writer names it.</summary>
+    TextInput = TextBox
+    Print = 6
+    Merged = 7
 End Enum
 
 ''' <summary> 縦位置の列挙定句 </summary>
@@ -30,6 +34,7 @@ Public Enum ExcelVerticalAlignTypes
     None = -1
     Top = 0
     Center = 1
+    Middle = Center
     Bottom = 2
     Distributed = 3
     Justify = 4
@@ -43,6 +48,7 @@ Public Enum ExcelHorizontalAlignTypes
     Right = 2
     Distributed = 3
     Justify = 4
+    Center_Selection = 5
 End Enum
 
 ''' <summary> 一時領域の種類 </summary>

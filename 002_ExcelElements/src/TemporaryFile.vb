@@ -1,13 +1,12 @@
 Option Explicit On
 Option Strict On
 
-Imports Belsara.Utility.NumberedCollection
 
 ''' <summary>
 ''' テンポラリファイル/フォルダ情報を格納するクラスです。
 ''' </summary>
 Public Class TemporaryFile
-    Inherits Belsara.Utility.IntKeyedItem
+    Inherits IntKeyedItem
 
 #Region "Private/Proteted Members/Constants"
     Private Shared _keyServer As New IntKeyServer()

@@ -1,7 +1,6 @@
 Option Explicit On
 Option Strict On
 
-Imports Belsara.Utility.NumberedCollection
 
 ''' <summary>
 ''' テンポラリファイルを管理するクラスです。

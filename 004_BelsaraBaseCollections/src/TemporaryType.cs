@@ -8,6 +8,8 @@ namespace Belsara.BaseCollections
     public enum TemporaryType
     {
         File,
-        Folder
+        Folder,
+        DrawingFile,
+        Undefined
     }
 }

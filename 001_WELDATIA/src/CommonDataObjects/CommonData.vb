@@ -514,6 +514,8 @@ End Class
     End Property
 End Class
 
+Public Delegate Sub CommonDatasEventHandler(sender As Object, e As CommonDataEventArgs)
+
 '************************************************************************************************
 '　クラス名：保存データコレクションクラス
 '　機能：保存データ項目のコレクション

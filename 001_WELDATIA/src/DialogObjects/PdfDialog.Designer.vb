@@ -1,7 +1,7 @@
 Namespace DialogObjects
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class PdfDialog
-    Inherits WELDATIA.DialogBase
+    Inherits DialogBase
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -1,6 +1,6 @@
 Namespace DialogObjects
 Public Class PdfDialog
-    Inherits WELDATIA.DialogBase
+    Inherits DialogBase
     ''' <summary>
     ''' ExpandAll must follow InitializeComponent, which creates the tree nodes.
     ''' </summary>

@@ -1,4 +1,5 @@
 Imports WELDATIA.WorkPageKeys
+Imports Belsara.Utilitys
 
 Namespace DocumentObjects
 Partial Public Class DocumentTemplateWorkPageDesign
@@ -46,7 +47,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                         ' The value is truncated, not rounded. For example, 0.876 is shown as
                         ' "0.87".
                         d = ConvertValue.RoundDown(d, 2)
-                        s = Format(d, "0.00")
+                        s = Strings.Format(d, "0.00")
                     End If
                     SetValue(dataKey, s)
 
@@ -88,7 +89,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                         Dim d As Decimal = ConvertValue.ToDecimal(cellValue)
                         ' Truncated to one decimal, e.g. 2.86 is shown as "2.8".
                         d = ConvertValue.RoundDown(d, 1)
-                        s = Format(d, "0.0")
+                        s = Strings.Format(d, "0.0")
                     End If
                     SetValue(dataKey, s)
 
@@ -193,7 +194,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
 
                     '一次エネルギー消費量
                     Dim gj As Double = ConvertValue.RoundUp(homeEnergyConsumption1_設計Value / 1000, 1)
-                    homeEnergyConsumption1_設計GJ = Format(gj, "#,0.0")
+                    homeEnergyConsumption1_設計GJ = Strings.Format(gj, "#,0.0")
                     flg = True
                 Else
                     ' If any of the eight inputs is blank, this returns before the totals are
@@ -270,7 +271,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                     Dim d As Decimal = CDec(ConvertValue.ToDouble(cellValue))
                     ' The display rounds, but stars are judged on the unrounded value. For
                     ' example, 0.804 shows "0.80" yet gets four stars.
-                    SetValue(dataKey, Format(d, "0.00"))
+                    SetValue(dataKey, Strings.Format(d, "0.00"))
 
                     ' Cases are tested in order, so the thresholds must stay ascending. Above 1.1
                     ' the result stays "評価外".
@@ -321,7 +322,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                 Else
                     d = ConvertValue.RoundUp(d, 1)
                 End If
-                home_homeEnergy_Sakugenryo = Format(d, "#,0.0")
+                home_homeEnergy_Sakugenryo = Strings.Format(d, "#,0.0")
             End If
             SetValue(DocumentDesignKeys.ゼロエネH28V26_一次エネ太陽光除く削減量, home_homeEnergy_Sakugenryo)
 
@@ -390,7 +391,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                 Else
                     homeEnergyConsumption2Value = ConvertValue.RoundUp(homeEnergyConsumption2Value, 1)
                 End If
-                homeEnergyConsumption2 = Format(homeEnergyConsumption2Value, "#,0.0")
+                homeEnergyConsumption2 = Strings.Format(homeEnergyConsumption2Value, "#,0.0")
             End If
             SetValue(DocumentDesignKeys.ゼロエネH28V26_再生可能加えた一次エネ消費量, homeEnergyConsumption2)
 
@@ -408,7 +409,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                 Else
                     d = ConvertValue.RoundUp(d, 1)
                 End If
-                homeEnergy_all = Format(d, "#,0.0")
+                homeEnergy_all = Strings.Format(d, "#,0.0")
             End If
             SetValue(DocumentDesignKeys.ゼロエネH28V26_一次エネ全体削減量, homeEnergy_all)
 

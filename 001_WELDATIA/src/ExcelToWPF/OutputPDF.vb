@@ -305,9 +305,6 @@ Namespace ExcelToWPF
             Try
                 _pdfDocument = New Document(PageSize.A4)
                 Me._pdfDocument.SetMargins(CSng(Margin.Left), CSng(Margin.Right), CSng(Margin.Top), CSng(Margin.Bottom))
-                ' Compress is accessed through the Document type, so this setting applies to every
-                ' document written in the process.
-                Document.Compress = False
                 ' FileMode.Create truncates an existing file. If another program holds the file
                 ' open, this throws and the in-use message is shown.
                 Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(_pdfDocument, New System.IO.FileStream(pdfFilePath, IO.FileMode.Create))
@@ -1147,16 +1144,18 @@ Namespace ExcelToWPF
                         '内部で32bitキャラクタが含まれる
                         If Char.IsSurrogate(sCompString(0)) Then
                             ' A surrogate-pair character is rasterised with GDI+ at 80 points into
-                            ' a 100 × 100 bitmap. It is placed as an image with white as the
-                            ' transparent colour, then the pen moves right by exactly one font
-                            ' size whatever the glyph width.
+                            ' a 100 × 100 bitmap. It is placed as an image whose transparent
+                            ' pixels are filled with white, then the pen moves right by exactly one
+                            ' font size whatever the glyph width.
                             Dim img As New System.Drawing.Bitmap(100, 100)
                             Using brushFilll As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(img)
                                 Using font2 As New System.Drawing.Font("ＭＳ 明朝", 80.0F)
+                                    brushFilll.Clear(System.Drawing.Color.White)
                                     brushFilll.DrawString(sCompString, font2, System.Drawing.Brushes.Black, -22.0F, -5.0F)
                                 End Using
                             End Using
-                            Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(img, iTextSharp.text.Color.WHITE)
+                            Dim png As New MemoryStream : img.Save(png, System.Drawing.Imaging.ImageFormat.Png)
+                            Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(png.ToArray())
                             ' The scale follows item.FontSize rather than the ratio-adjusted
                             ' fontSize.
                             Dim scale As Single = CSng(item.FontSize / 1.1)
@@ -1347,7 +1346,7 @@ Namespace ExcelToWPF
                                 ' A zero line width gives the thinnest line the viewer can draw,
                                 ' so the black outline stays visible around the grey.
                                 _pdfCanvas.SetLineWidth(0F)
-                                _pdfCanvas.SetColorFill(iTextSharp.text.Color.LIGHT_GRAY)
+                                _pdfCanvas.SetColorFill(iTextSharp.text.BaseColor.LightGray)
                                 _pdfCanvas.Rectangle(CSng(CellRect.Left + drawOffset.X), CSng(CellRect.Bottom - drawOffset.Y), CellRect.Width, CellRect.Height)
 
                                 _pdfCanvas.SetRGBColorStroke(0, 0, 0)

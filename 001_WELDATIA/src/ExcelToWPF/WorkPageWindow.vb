@@ -1221,7 +1221,7 @@ Partial Public Class WorkPageWindow
         Try
             ' Process.Start with a URL opens it in the system's default handler. Any failure is
             ' swallowed, leaving the form unchanged.
-            Diagnostics.Process.Start(e.Uri.AbsoluteUri)
+            System.Diagnostics.Process.Start(e.Uri.AbsoluteUri)
         Catch
         End Try
 
@@ -1478,6 +1478,52 @@ Partial Public Class WorkPageWindow
             _checkedEventCancel = False
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' チェックボックスセルのチェックイベント
+    ''' </summary>
+    ''' <param name="sender">イベント発生源</param>
+    ''' <param name="e">イベントデータ</param>
+    ''' <remarks>連動するチェックボックスへ反映する（マスクの再描画は OnCheckBox_CheckedChanged が行う）</remarks>
+    Protected Sub OnCheckBoxCell_CheckChanged(sender As Object, e As RoutedEventArgs)
+        Dim cb As CheckBox = TryCast(sender, CheckBox)
+        If cb IsNot Nothing AndAlso TypeOf cb.Tag Is CellBase Then
+            Me.CheckData(DirectCast(cb.Tag, CellBase).DataKey, cb.IsChecked.GetValueOrDefault())
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' セルのフォーカス喪失イベント
+    ''' </summary>
+    ''' <param name="sender">イベント発生源</param>
+    ''' <param name="e">イベントデータ</param>
+    ''' <remarks>入力値を文書へ保存し、文書側の連動（SyncDesignRealtime）の結果を再表示してマスクを最新化する</remarks>
+    Protected Sub OnCell_LostFocus(sender As Object, e As RoutedEventArgs)
+        If _checkedEventCancel OrElse _dataLoading OrElse _root Is Nothing OrElse _root.ActiveDocument Is Nothing Then
+            Return
+        End If
+        ' Only a window showing the document's design data takes part, and only cells with a key.
+        Dim dic As Dictionary(Of Integer, String) = _root.ActiveDocument.TemplateDesign.DataDictionary
+        Dim fe As FrameworkElement = TryCast(sender, FrameworkElement)
+        If Not _dataDictionaries.Contains(dic) OrElse fe Is Nothing OrElse Not TypeOf fe.Tag Is CellBase Then
+            Return
+        End If
+        Dim dataKey As Integer = DirectCast(fe.Tag, CellBase).DataKey
+        Try
+            ' The screen is saved first, so the sync sees every value and LoadData loses none.
+            Me.SaveData(dic)
+            Dim value As Object = ""
+            If TypeOf fe Is CheckBox Then
+                value = DirectCast(fe, CheckBox).IsChecked.GetValueOrDefault()
+            ElseIf dic.ContainsKey(dataKey) Then
+                value = dic(dataKey)
+            End If
+            _root.ActiveDocument.TemplateDesign.SyncDesignRealtime(dataKey, value)
+            Me.LoadData(dic)
+            Me.Refresh()
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>

@@ -3,7 +3,7 @@ Imports Belsara.FixedDataObjects
 Imports Belsara.BaseCollections
 Imports Belsara.Utilitys
 
-Imports WELDATIA.DocumentObjects
+Imports DocumentObjects
 
 
 Namespace WELDATIA

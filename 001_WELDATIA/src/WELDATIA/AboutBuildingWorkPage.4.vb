@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports WELDATIA.DocumentObjects
+Imports DocumentObjects
 Imports WELDATIA.WorkPageUtility
 
 Namespace WELDATIA

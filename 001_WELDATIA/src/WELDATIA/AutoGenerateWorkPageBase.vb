@@ -93,8 +93,8 @@ Public Partial Class AutoGenerateWorkPageBase
             Me._scrollViewer.Background = Media.Brushes.WhiteSmoke
 
             Me._scrollViewer.Padding = New Thickness(0)
-            Me._scrollViewer.HorizontalScrollBarVisibility = Controls.ScrollBarVisibility.Auto
-            Me._scrollViewer.VerticalScrollBarVisibility = Controls.ScrollBarVisibility.Auto
+            Me._scrollViewer.HorizontalScrollBarVisibility = Windows.Controls.ScrollBarVisibility.Auto
+            Me._scrollViewer.VerticalScrollBarVisibility = Windows.Controls.ScrollBarVisibility.Auto
             Me._scrollViewer.BorderBrush = Media.Brushes.Black
             Me._scrollViewer.HorizontalAlignment = HorizontalAlignment.Stretch
             Me._scrollViewer.VerticalAlignment = VerticalAlignment.Stretch

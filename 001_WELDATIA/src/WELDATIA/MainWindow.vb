@@ -1,6 +1,6 @@
-Imports WELDATIA.CommonData
-Imports WELDATIA.CommandObjects
-Imports WELDATIA.DocumentObjects
+Imports CommonDataObjects
+Imports CommandObjects
+Imports DocumentObjects
 Imports Belsara.FixedDataObjects
 Imports Belsara.BaseCollections
 
@@ -408,13 +408,13 @@ Partial Public Class MainWindow
             ' Label8 keeps its previous text for any ApplicationDtStyle value not listed here.
             Me.Label7.Text = "申請日が"
             Select Case Me._root.ActiveDocument.Properties.ApplicationDtStyle
-                Case WELDATIA.DocumentObjects.ApplicationDtStyle.旧基準
+                Case DocumentObjects.ApplicationDtStyle.旧基準
                     Me.Label8.Text = "2022年9月30日以前"
-                Case WELDATIA.DocumentObjects.ApplicationDtStyle.新基準1
+                Case DocumentObjects.ApplicationDtStyle.新基準1
                     Me.Label8.Text = "2022年10月1日以降"
-                Case WELDATIA.DocumentObjects.ApplicationDtStyle.新基準2
+                Case DocumentObjects.ApplicationDtStyle.新基準2
                     Me.Label8.Text = "誘導仕様基準施行後"
-                Case WELDATIA.DocumentObjects.ApplicationDtStyle.新制度2404
+                Case DocumentObjects.ApplicationDtStyle.新制度2404
                     Me.Label8.Text = "2024-04 新制度"
             End Select
 
@@ -1574,12 +1574,12 @@ Partial Public Class MainWindow
     ''' </summary>
     Protected Property NextOpenFilePath() As String = ""
     ''' <summary>
-    ''' PostMessage returns at once, so the file opens only after the current event handling has
-    ''' finished.
+    ''' BeginInvoke returns at once, so the file opens only after the current event handling has
+    ''' finished, through the window's own message loop.
     ''' </summary>
     Public Sub PostOpenDocument(ByVal filePath As String)
         Me._root.MainWindow.NextOpenFilePath = filePath
-        PostMessage(Me.Handle, WM_OPENDOCUMENT, IntPtr.Zero, IntPtr.Zero)
+        Me.BeginInvoke(New MethodInvoker(Sub() Me.WndProc(Message.Create(Me.Handle, WM_OPENDOCUMENT, IntPtr.Zero, IntPtr.Zero))))
 
     End Sub
     ''' <summary>

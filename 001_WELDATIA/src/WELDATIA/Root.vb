@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 Imports System.IO
-Imports WELDATIA.DocumentObjects
+Imports DocumentObjects
 
 Namespace WELDATIA
 ''' <summary>

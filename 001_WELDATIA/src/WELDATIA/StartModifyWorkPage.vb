@@ -1,5 +1,5 @@
 Imports System.IO
-Imports WELDATIA.DocumentObjects
+Imports DocumentObjects
 
 Namespace WELDATIA
 Partial Public Class StartModifyWorkPage

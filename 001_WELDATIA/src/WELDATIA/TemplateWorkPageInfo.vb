@@ -455,18 +455,18 @@ Namespace WELDATIA
 
                     ' Each attachment page is added only when at least one person other than the
                     ' representative is registered for that role.
-                    If _document.ApplicationSummary.GetCount(DocumentObjects.PersonPages.代表以外の申請者) > 0 Then
+                    If _document.ApplicationSummary.EntryCount(DocumentObjects.PersonPages.代表以外の申請者) > 0 Then
                         listTemplateKeys.Add(TemplateKeys.BELS申請書_第二面_別紙1)
                     End If
-                    If _document.ApplicationSummary.GetCount(DocumentObjects.PersonPages.代表以外の建築主) > 0 Then
+                    If _document.ApplicationSummary.EntryCount(DocumentObjects.PersonPages.代表以外の建築主) > 0 Then
                         listTemplateKeys.Add(TemplateKeys.BELS申請書_第二面_別紙3)
                     End If
-                    If _document.ApplicationSummary.GetCount(DocumentObjects.PersonPages.代表以外の設計者) > 0 Then
+                    If _document.ApplicationSummary.EntryCount(DocumentObjects.PersonPages.代表以外の設計者) > 0 Then
                         listTemplateKeys.Add(TemplateKeys.BELS申請書_第二面_別紙4)
                     End If
                     '2404制度では「工事施工者の欄」はシートから無くなるため新制度の場合は用紙を常に作成しないように修正v1.0.0.21
                     If _document.Properties.ApplicationDtStyle <> DocumentObjects.ApplicationDtStyle.新制度2404 Then
-                        If _document.ApplicationSummary.GetCount(DocumentObjects.PersonPages.代表以外の工事施工者) > 0 Then
+                        If _document.ApplicationSummary.EntryCount(DocumentObjects.PersonPages.代表以外の工事施工者) > 0 Then
                             listTemplateKeys.Add(TemplateKeys.BELS申請書_第二面_別紙5)
                         End If
                     End If
