@@ -54,7 +54,7 @@ namespace Belnedex.ExcelLateBinding
                     // ExcelオブジェクトがNULLでなければ解放を試みる
                     if (_excelObject != null)
                     {
-                        Marshal.ReleaseComObject(_excelObject);
+                        if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);
                     }
                 }
                // ExcelオブジェクトをNULLにクリアしておく
@@ -99,7 +99,7 @@ namespace Belnedex.ExcelLateBinding
                     null,
                     ChartObject,
                     null);
-            Marshal.ReleaseComObject(ChartObject);
+            if (Marshal.IsComObject(ChartObject)) Marshal.ReleaseComObject(ChartObject);
             // The new Chart wrapper owns the chart reference.
             return new Chart(chart);
         }//Item

@@ -27,16 +27,16 @@ namespace Belnedex.ExcelLateBinding
         /// </summary>
         public Excel()
         {
-            // Returns null, rather than throwing, when the ProgID is not registered, so the null
-            // check below is the only sign the application is missing.
-            Type excelType = Type.GetTypeFromProgID("Excel.Application");
+            // CreateObject throws when no class is registered (or found beside the program) under
+            // the ProgID, so the null check below only guards against a null result.
+            object excelType = Microsoft.VisualBasic.Interaction.CreateObject("Excel.Application");
             if (excelType == null)
             {
                 throw new Exception("Excelがインストールされていません。");
             }
 
             // Starts a new application process; Dispose or Quit must run or it stays alive.
-            _excelObject = Activator.CreateInstance(excelType);
+            _excelObject = excelType;
 
             if (_excelObject == null)
             {
@@ -385,7 +385,7 @@ namespace Belnedex.ExcelLateBinding
                 catch
                 {
                 }
-                Marshal.ReleaseComObject(_excelObject);
+                if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);
                 _excelObject = null;
                 // Marks this object disposed; the reference is already null, so the inner Dispose
                 // releases nothing twice.

@@ -79,7 +79,7 @@ namespace Belnedex.ExcelLateBinding
                     // ExcelオブジェクトがNULLでなければ解放を試みる
                     if (_excelObject != null)
                     {
-                        Marshal.ReleaseComObject(_excelObject);
+                        if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);
                     }
                 }
                 // ExcelオブジェクトをNULLにクリアしておく

@@ -59,7 +59,7 @@ namespace Belnedex.ExcelLateBinding
                     {
                         // Runs only on an explicit Dispose, never from a finalizer, where the COM
                         // object may already be unusable.
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(_excelObject)) System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
                     }
                 }
 

@@ -43,7 +43,7 @@ namespace Belnedex.ExcelLateBinding
 				{ 
 					if (_excelObject != null) 
 					{ 
-						Marshal.ReleaseComObject(_excelObject);  
+						if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);  
 					} 
 				} 
 				// Cleared in both paths so later member access throws instead of reaching a

@@ -71,7 +71,7 @@ namespace Belnedex.ExcelLateBinding
                     if (_excelObject != null)
                     {
                         // Excelインスタンスをアンロードする
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(_excelObject)) System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
                     }
                 }
 

@@ -62,7 +62,7 @@ namespace Belnedex.ExcelLateBinding
                     {
                         // Each call drops one runtime callable wrapper reference; other wrappers
                         // built around the same object keep their own count.
-                        Marshal.ReleaseComObject(_excelObject);
+                        if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);
                     }
                 }
                 // ExcelオブジェクトをNULLにクリアしておく

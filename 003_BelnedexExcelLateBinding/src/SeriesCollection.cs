@@ -55,7 +55,7 @@ namespace Belnedex.ExcelLateBinding
                     {
                         // Runs only on an explicit Dispose; the reference is cleared below on both
                         // paths, so later calls do nothing.
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(_excelObject)) System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
                     }
                 }
 

@@ -34,7 +34,7 @@ namespace Belnedex.ExcelLateBinding
 				{ 
 					if (_excelObject != null) 
 					{ 
-						Marshal.ReleaseComObject(_excelObject);  
+						if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);  
 					} 
 				} 
 				_excelObject = null;

@@ -66,7 +66,7 @@ namespace Belnedex.ExcelLateBinding
                     {
                         // Only the Shapes COM object is released; the sheet reference is just
                         // dropped below.
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(_excelObject)) System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
                     }
                 }
 

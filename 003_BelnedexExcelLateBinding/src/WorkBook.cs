@@ -132,7 +132,7 @@ namespace Belnedex.ExcelLateBinding
 				catch
 				{};
 
-				Marshal.ReleaseComObject(_excelObject);  
+				if (Marshal.IsComObject(_excelObject)) Marshal.ReleaseComObject(_excelObject);  
 				_excelObject = null; 
 				Dispose();
 			} 		

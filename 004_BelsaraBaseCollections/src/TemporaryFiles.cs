@@ -77,6 +77,16 @@ namespace Belsara.BaseCollections
         /// <summary>
         /// Generic item creation always makes a File with the default file prefix; args is ignored.
         /// </summary>
+        protected override void Dispose(bool disposing)
+        {
+            // Each item deletes its file or folder when it is disposed.
+            if (disposing && _items != null)
+            {
+                foreach (TemporaryFile item in _items) item.Dispose();
+            }
+            base.Dispose(disposing);
+        }
+
         protected override object CreateItem(int key, ObjectCreateItemArgs args)
         {
             return CreateItem(key, TemporaryType.File, null, _defaultFileNamePrefix, null);

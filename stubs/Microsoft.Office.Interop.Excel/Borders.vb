@@ -30,14 +30,23 @@ Public Class Border
         _index = index
     End Sub
 
-    ''' <summary>The edge of the top-left cell, or the neighbour's opposite edge when the cell has none.</summary>
+    ''' <summary>
+    ''' The edge as the cell along it has it (left / top / inside lines: the top-left cell; right: the top-right;
+    ''' bottom: the bottom-left), or as the neighbour across the edge has it when the cell has none.
+    ''' </summary>
     Private Function Data() As BorderData
-        Dim r As Integer = _range.Row1, c As Integer = _range.Column1
+        Dim r As Integer = _range.Row1, c As Integer = _range.Column1, edge As XlBordersIndex = _index
+        Select Case _index
+            Case XlBordersIndex.xlEdgeRight : c = _range.Column2
+            Case XlBordersIndex.xlEdgeBottom : r = _range.Row2
+            Case XlBordersIndex.xlInsideVertical : edge = XlBordersIndex.xlEdgeRight
+            Case XlBordersIndex.xlInsideHorizontal : edge = XlBordersIndex.xlEdgeBottom
+        End Select
         Dim d As BorderData = Nothing
         Dim own As CellData = _range.Sheet.GetData(r, c, False)
-        If own IsNot Nothing AndAlso own.Edges.TryGetValue(_index, d) Then Return d
+        If own IsNot Nothing AndAlso own.Edges.TryGetValue(edge, d) Then Return d
         Dim nr As Integer = r, nc As Integer = c, opposite As XlBordersIndex
-        Select Case _index
+        Select Case edge
             Case XlBordersIndex.xlEdgeLeft : nc -= 1 : opposite = XlBordersIndex.xlEdgeRight
             Case XlBordersIndex.xlEdgeRight : nc += 1 : opposite = XlBordersIndex.xlEdgeLeft
             Case XlBordersIndex.xlEdgeTop : nr -= 1 : opposite = XlBordersIndex.xlEdgeBottom

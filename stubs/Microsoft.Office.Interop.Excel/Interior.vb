@@ -4,8 +4,8 @@ Public Class Interior
     Private ReadOnly _each As Func(Of IEnumerable(Of CellData))
     Private ReadOnly _first As Func(Of CellData)
 
-    Friend Sub New(each As Func(Of IEnumerable(Of CellData)), first As Func(Of CellData))
-        _each = each
+    Friend Sub New(cells As Func(Of IEnumerable(Of CellData)), first As Func(Of CellData))
+        _each = cells
         _first = first
     End Sub
 

@@ -48,25 +48,34 @@ Public Class Range
         Return If(Sheet.GetData(Row1, Column1, False), CellData.Blank)
     End Function
 
-    ''' <summary>Cells(r, c) relative to the top-left cell; in Rows / Columns mode, the n-th row / column.</summary>
-    Default Public ReadOnly Property Item(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Object
+    Friend Function Intersects(other As Range) As Boolean
+        Return other.Sheet Is Sheet AndAlso other.Row1 <= Row2 AndAlso other.Row2 >= Row1 AndAlso other.Column1 <= Column2 AndAlso other.Column2 >= Column1
+    End Function
+
+    ''' <summary>The n-th cell (row by row), or in Rows / Columns mode the n-th row / column.</summary>
+    Default Public ReadOnly Property Item(RowIndex As Object) As Object
         Get
             Select Case Mode
                 Case Modes.Rows
                     Dim r As Integer = Row1 + CInt(RowIndex) - 1
                     Return New Range(Sheet, r, Column1, r, Column2)
                 Case Modes.Columns
-                    Dim c As Integer = Column1 + CInt(If(ColumnIndex, RowIndex)) - 1
+                    Dim c As Integer = Column1 + CInt(RowIndex) - 1
                     Return New Range(Sheet, Row1, c, Row2, c)
                 Case Else
-                    If ColumnIndex Is Nothing Then
-                        Dim width As Integer = Column2 - Column1 + 1
-                        Dim i As Integer = CInt(RowIndex) - 1
-                        Return New Range(Sheet, Row1 + i \ width, Column1 + i Mod width, Row1 + i \ width, Column1 + i Mod width)
-                    End If
-                    Dim r As Integer = Row1 + CInt(RowIndex) - 1, c As Integer = Column1 + CInt(ColumnIndex) - 1
-                    Return New Range(Sheet, r, c, r, c)
+                    Dim width As Integer = Column2 - Column1 + 1
+                    Dim i As Integer = CInt(RowIndex) - 1
+                    Return New Range(Sheet, Row1 + i \ width, Column1 + i Mod width, Row1 + i \ width, Column1 + i Mod width)
             End Select
+        End Get
+    End Property
+
+    ''' <summary>The cell (r, c) counted from this range's top-left cell.</summary>
+    Default Public ReadOnly Property Item(RowIndex As Object, ColumnIndex As Object) As Object
+        Get
+            If RowIndex Is Nothing Then Return Me.Item(ColumnIndex)
+            Dim r As Integer = Row1 + CInt(RowIndex) - 1, c As Integer = Column1 + CInt(ColumnIndex) - 1
+            Return New Range(Sheet, r, c, r, c)
         End Get
     End Property
 
@@ -78,7 +87,7 @@ Public Class Range
 
     Public ReadOnly Property Cells(RowIndex As Object, ColumnIndex As Object) As Range
         Get
-            Return Cells.Item(RowIndex, ColumnIndex)
+            Return Me.Cells.Item(RowIndex, ColumnIndex)
         End Get
     End Property
 
@@ -90,7 +99,7 @@ Public Class Range
 
     Public ReadOnly Property Rows(RowIndex As Object) As Range
         Get
-            Return Rows.Item(RowIndex)
+            Return Me.Rows.Item(RowIndex)
         End Get
     End Property
 
@@ -100,9 +109,9 @@ Public Class Range
         End Get
     End Property
 
-    Public ReadOnly Property Columns(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Range
+    Public ReadOnly Property Columns(ColumnIndex As Object) As Range
         Get
-            Return Columns.Item(RowIndex, ColumnIndex)
+            Return Me.Columns.Item(ColumnIndex)
         End Get
     End Property
 
@@ -133,8 +142,8 @@ Public Class Range
         Get
             Dim w As Double = 0
             For c As Integer = Column1 To Column2
-                Dim chars As Double = Worksheet.StandardWidth
-                Sheet.ColumnWidths.TryGetValue(c, chars)
+                Dim chars As Double
+                If Not Sheet.ColumnWidths.TryGetValue(c, chars) Then chars = Worksheet.StandardWidth
                 If chars > 0 Then w += Math.Truncate(chars * 7 + 5) * 0.75
             Next
             Return w
@@ -149,6 +158,32 @@ Public Class Range
             Next
             Return h
         End Get
+    End Property
+
+    ''' <summary>Width in characters of the first column.</summary>
+    Public Property ColumnWidth As Object
+        Get
+            Dim chars As Double
+            If Not Sheet.ColumnWidths.TryGetValue(Column1, chars) Then chars = Worksheet.StandardWidth
+            Return chars
+        End Get
+        Set(value As Object)
+            For c As Integer = Column1 To Column2 : Sheet.ColumnWidths(c) = CDbl(value) : Next
+            Sheet.Parent.Saved = False
+        End Set
+    End Property
+
+    ''' <summary>Height in points of the first row.</summary>
+    Public Property RowHeight As Object
+        Get
+            Dim h As Double
+            If Not Sheet.RowHeights.TryGetValue(Row1, h) Then h = Worksheet.StandardHeight
+            Return h
+        End Get
+        Set(value As Object)
+            For r As Integer = Row1 To Row2 : Sheet.RowHeights(r) = CDbl(value) : Next
+            Sheet.Parent.Saved = False
+        End Set
     End Property
 
     ''' <summary>One cell: its value (Nothing when empty). Several: a 1-based Object(,).</summary>
@@ -172,7 +207,9 @@ Public Class Range
                     End If
                     ' Excel keeps every number as a Double.
                     If v IsNot Nothing AndAlso TypeOf v IsNot Boolean AndAlso TypeOf v IsNot String AndAlso TypeOf v IsNot Date AndAlso IsNumeric(v) Then v = CDbl(v)
-                    Sheet.GetData(r, c, True).Value = v
+                    Dim d As CellData = Sheet.GetData(r, c, True)
+                    If Sheet.ProtectContents AndAlso CBool(d.Locked) Then Throw New InvalidOperationException("The cell is on a protected sheet.")
+                    d.Value = v
                 Next
             Next
         End Set
@@ -183,7 +220,7 @@ Public Class Range
             Return First().HorizontalAlignment
         End Get
         Set(value As Object)
-            For Each d As CellData In EachCell() : d.HorizontalAlignment = value : Next
+            For Each d As CellData In EachCell() : d.HorizontalAlignment = CInt(value) : Next
         End Set
     End Property
 
@@ -192,7 +229,57 @@ Public Class Range
             Return First().VerticalAlignment
         End Get
         Set(value As Object)
-            For Each d As CellData In EachCell() : d.VerticalAlignment = value : Next
+            For Each d As CellData In EachCell() : d.VerticalAlignment = CInt(value) : Next
+        End Set
+    End Property
+
+    Public Property WrapText As Object
+        Get
+            Return First().WrapText
+        End Get
+        Set(value As Object)
+            For Each d As CellData In EachCell() : d.WrapText = CBool(value) : Next
+        End Set
+    End Property
+
+    Public Property ShrinkToFit As Object
+        Get
+            Return First().ShrinkToFit
+        End Get
+        Set(value As Object)
+            For Each d As CellData In EachCell() : d.ShrinkToFit = CBool(value) : Next
+        End Set
+    End Property
+
+    Public Property Locked As Object
+        Get
+            Return First().Locked
+        End Get
+        Set(value As Object)
+            For Each d As CellData In EachCell() : d.Locked = CBool(value) : Next
+        End Set
+    End Property
+
+    ''' <summary>The defined name that refers to exactly this range (Nothing if none); setting one defines it.</summary>
+    Public Property Name As Object
+        Get
+            For Each kv As KeyValuePair(Of String, Range) In Sheet.Names
+                If kv.Value.Row1 = Row1 AndAlso kv.Value.Column1 = Column1 AndAlso kv.Value.Row2 = Row2 AndAlso kv.Value.Column2 = Column2 Then Return kv.Key
+            Next
+            Return Nothing
+        End Get
+        Set(value As Object)
+            Sheet.Names(CStr(value)) = Cells
+        End Set
+    End Property
+
+    ''' <summary>xlPageBreakManual (-4135) above a row that has one, else xlPageBreakNone (-4142).</summary>
+    Public Property PageBreak As Object
+        Get
+            Return If(Sheet.PageBreaks.Contains(Row1), -4135, -4142)
+        End Get
+        Set(value As Object)
+            If CInt(value) = -4142 Then Sheet.PageBreaks.Remove(Row1) Else Sheet.PageBreaks.Add(Row1)
         End Set
     End Property
 
@@ -211,7 +298,7 @@ Public Class Range
             If CBool(value) Then
                 Merge()
             Else
-                Sheet.MergeAreas.RemoveAll(Function(m) m.Row1 <= Row2 AndAlso m.Row2 >= Row1 AndAlso m.Column1 <= Column2 AndAlso m.Column2 >= Column1)
+                Sheet.MergeAreas.RemoveAll(Function(m) Intersects(m))
             End If
         End Set
     End Property
@@ -225,24 +312,103 @@ Public Class Range
 
     Public Sub Merge()
         MergeCells = False
-        Sheet.MergeAreas.Add(New Range(Sheet, Row1, Column1, Row2, Column2))
+        Sheet.MergeAreas.Add(Cells)
+        Sheet.Parent.Saved = False
     End Sub
 
-    Public ReadOnly Property Font As Font
+    ''' <summary>Values and formats go to the same-sized block at the destination's top-left cell.</summary>
+    Public Sub Copy(Destination As Object)
+        Dim dest As Range = DirectCast(Destination, Range)
+        Dim copied As New List(Of KeyValuePair(Of Long, CellData))
+        For r As Integer = Row1 To Row2
+            For c As Integer = Column1 To Column2
+                Dim d As CellData = Sheet.GetData(r, c, False)
+                copied.Add(New KeyValuePair(Of Long, CellData)(Worksheet.Key(dest.Row1 + r - Row1, dest.Column1 + c - Column1), If(d Is Nothing, Nothing, d.Clone())))
+            Next
+        Next
+        For Each kv As KeyValuePair(Of Long, CellData) In copied
+            dest.Sheet.Data.Remove(kv.Key)
+            If kv.Value IsNot Nothing Then dest.Sheet.Data.Add(kv.Key, kv.Value)
+        Next
+        dest.Sheet.Parent.Saved = False
+    End Sub
+
+    ''' <summary>Whole columns shift right and widths go with them; anything else shifts cells down (with row heights for whole rows).</summary>
+    Public Sub Insert()
+        Shift(Me, If(Mode = Modes.Columns, Column2 - Column1 + 1, Row2 - Row1 + 1), Mode = Modes.Columns)
+    End Sub
+
+    ''' <summary>Clears the cells and closes the gap: whole columns shift left, anything else shifts up.</summary>
+    Public Sub Delete()
+        For r As Integer = Row1 To Row2
+            For c As Integer = Column1 To Column2
+                Sheet.Data.Remove(Worksheet.Key(r, c))
+            Next
+        Next
+        Shift(Me, -If(Mode = Modes.Columns, Column2 - Column1 + 1, Row2 - Row1 + 1), Mode = Modes.Columns)
+    End Sub
+
+    ''' <summary>Moves the cells at and beyond the range (in its columns, or rows when sideways) by n.</summary>
+    Private Shared Sub Shift(rg As Range, n As Integer, sideways As Boolean)
+        Dim sheet As Worksheet = rg.Sheet
+        Dim moved As New Dictionary(Of Long, CellData)
+        For Each kv As KeyValuePair(Of Long, CellData) In sheet.Data
+            Dim r As Integer = CInt(kv.Key \ (Worksheet.MaxColumns + 1)), c As Integer = CInt(kv.Key Mod (Worksheet.MaxColumns + 1))
+            If sideways AndAlso r >= rg.Row1 AndAlso r <= rg.Row2 AndAlso c >= rg.Column1 Then
+                c += n
+            ElseIf Not sideways AndAlso c >= rg.Column1 AndAlso c <= rg.Column2 AndAlso r >= rg.Row1 Then
+                r += n
+            End If
+            If r >= 1 AndAlso c >= 1 AndAlso r <= Worksheet.MaxRows AndAlso c <= Worksheet.MaxColumns Then moved(Worksheet.Key(r, c)) = kv.Value
+        Next
+        sheet.Data.Clear()
+        For Each kv As KeyValuePair(Of Long, CellData) In moved : sheet.Data.Add(kv.Key, kv.Value) : Next
+        If rg.Mode <> Modes.Cells Then
+            Dim sizes As Dictionary(Of Integer, Double) = If(sideways, sheet.ColumnWidths, sheet.RowHeights)
+            Dim start As Integer = If(sideways, rg.Column1, rg.Row1)
+            Dim kept As New Dictionary(Of Integer, Double)
+            For Each kv As KeyValuePair(Of Integer, Double) In sizes
+                Dim i As Integer = If(kv.Key >= start, kv.Key + n, kv.Key)
+                If i >= 1 AndAlso (n > 0 OrElse kv.Key < start OrElse kv.Key >= start - n) Then kept(i) = kv.Value
+            Next
+            sizes.Clear()
+            For Each kv As KeyValuePair(Of Integer, Double) In kept : sizes.Add(kv.Key, kv.Value) : Next
+        End If
+        sheet.Parent.Saved = False
+    End Sub
+
+    Public Sub [Select]()
+        Sheet.Activate()
+        Sheet.Selection = Me
+    End Sub
+
+    Public ReadOnly Property Font As Excel.Font
         Get
-            Return New Font(Me)
+            Return New Excel.Font(AddressOf EachCell, AddressOf First)
         End Get
     End Property
 
-    Public ReadOnly Property Interior As Interior
+    Public ReadOnly Property Interior As Excel.Interior
         Get
-            Return New Interior(Me)
+            Return New Excel.Interior(AddressOf EachCell, AddressOf First)
         End Get
     End Property
 
-    Public ReadOnly Property Borders As Borders
+    Public ReadOnly Property Borders As Excel.Borders
         Get
-            Return New Borders(Me)
+            Return New Excel.Borders(Me)
+        End Get
+    End Property
+
+    Public ReadOnly Property Validation As Excel.Validation
+        Get
+            Return New Excel.Validation(Me)
+        End Get
+    End Property
+
+    Public ReadOnly Property FormatConditions As Excel.FormatConditions
+        Get
+            Return New Excel.FormatConditions(Me)
         End Get
     End Property
 End Class

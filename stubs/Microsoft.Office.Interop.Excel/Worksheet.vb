@@ -64,7 +64,7 @@ Public Class Worksheet
 
     Public ReadOnly Property Cells(RowIndex As Object, ColumnIndex As Object) As Excel.Range
         Get
-            Return Cells.Item(RowIndex, ColumnIndex)
+            Return Me.Cells.Item(RowIndex, ColumnIndex)
         End Get
     End Property
 
@@ -78,7 +78,7 @@ Public Class Worksheet
     Public ReadOnly Property Rows(RowIndex As Object) As Excel.Range
         Get
             If TypeOf RowIndex Is String Then Return Excel.Range.Parse(Me, CStr(RowIndex))
-            Return Rows.Item(RowIndex)
+            Return Me.Rows.Item(RowIndex)
         End Get
     End Property
 
@@ -92,13 +92,13 @@ Public Class Worksheet
     Public ReadOnly Property Columns(ColumnIndex As Object) As Excel.Range
         Get
             If TypeOf ColumnIndex Is String Then Return Excel.Range.Parse(Me, CStr(ColumnIndex))
-            Return Columns.Item(ColumnIndex)
+            Return Me.Columns.Item(ColumnIndex)
         End Get
     End Property
 
     Public ReadOnly Property Columns(RowIndex As Object, ColumnIndex As Object) As Excel.Range
         Get
-            Return Columns(If(ColumnIndex, RowIndex))
+            Return Me.Columns(If(ColumnIndex, RowIndex))
         End Get
     End Property
 
@@ -115,7 +115,7 @@ Public Class Worksheet
     ''' <summary>The rectangle spanning both ranges, whichever corners they are.</summary>
     Public ReadOnly Property Range(Cell1 As Object, Cell2 As Object) As Excel.Range
         Get
-            Dim a As Excel.Range = Range(Cell1), b As Excel.Range = Range(Cell2)
+            Dim a As Excel.Range = Me.Range(Cell1), b As Excel.Range = Me.Range(Cell2)
             Return New Excel.Range(Me, Math.Min(a.Row1, b.Row1), Math.Min(a.Column1, b.Column1), Math.Max(a.Row2, b.Row2), Math.Max(a.Column2, b.Column2))
         End Get
     End Property

@@ -361,14 +361,14 @@ Namespace CommandObjects
                     ' 住所_ks_jyuusho
                     value = getXmlContentsByElement(nodeListDan.Item(0), "住所")
                     ' 県
-                    Dim Ken As String = String.Empty
+                    Dim Ken As String = GetPref(value)
                     document.ApplicationSummary.SetValue(DocumentObjects.DocumentApplicationSummaryKeys.設計_申請者_都道府県, Ken)
                     value = value.Substring(value.IndexOf(Ken) + Ken.Length)
                     ' 市、郡
-                    Dim Shi As String = String.Empty
+                    Dim Shi As String = GetCountyCity(value)
                     document.ApplicationSummary.SetValue(DocumentObjects.DocumentApplicationSummaryKeys.設計_申請者_市区郡, Shi)
                     ' 区、町、村
-                    value = String.Empty
+                    value = value.Substring(value.IndexOf(Shi) + Shi.Length)
                     document.ApplicationSummary.SetValue(DocumentObjects.DocumentApplicationSummaryKeys.設計_申請者_区町村, value)
 
                     'ks_kaisyamei 会社名
@@ -397,10 +397,10 @@ Namespace CommandObjects
                         If Not IsNothing(xElemChild) Then
                             'ks_jyuusho 住所
                             Dim jyuusho As String = xElemChild.ChildNodes(1).InnerText
-                            Dim Ken As String = String.Empty
+                            Dim Ken As String = GetPref(jyuusho)
                             jyuusho = jyuusho.Substring(jyuusho.IndexOf(Ken) + Ken.Length)
-                            Dim Shi As String = String.Empty
-                            jyuusho = String.Empty
+                            Dim Shi As String = GetCountyCity(jyuusho)
+                            jyuusho = jyuusho.Substring(jyuusho.IndexOf(Shi) + Shi.Length)
                             'ks_kaisyamei 会社名
                             Dim kaisyamei As String = xElemChild.ChildNodes(2).InnerText
                             'ks_simei 氏名

@@ -611,9 +611,13 @@ Partial Public Class AboutBuildingWorkPage
     Private Sub SetPdfData(ByVal dataKey As DocumentObjects.DocumentDesignKeys, sValue As Object)
         ' Only numeric text is stored. Anything else, such as a unit left attached or a leftover
         ' label, clears the field to "" rather than keeping text.
+        ' The value is stored first, as the template pages store a cell before its sync: the sync
+        ' only formats and links, and stores nothing for keys it does not handle (第四面_対象面積).
         If IsNumeric(sValue) Then
+            _document.TemplateDesign.SetValue(dataKey, sValue)
             _document.TemplateDesign.SyncDesignRealtime(dataKey, sValue)
         Else
+            _document.TemplateDesign.SetValue(dataKey, "")
             _document.TemplateDesign.SyncDesignRealtime(dataKey, "")
         End If
     End Sub

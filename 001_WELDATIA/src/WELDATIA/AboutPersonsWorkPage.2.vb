@@ -3,10 +3,8 @@ Option Explicit On
 Imports WELDATIA
 Imports ExcelElements
 Imports System.Windows.Forms
-Imports WELDATIA.DocumentObjects
-Imports WELDATIA.DocumentObjects.DocumentFDPropertiesKeys
-Imports WELDATIA.DocumentObjects.DocumentSpecKeys
-Imports WELDATIA.DocumentObjects.DocumentApplicationSummaryKeys
+Imports DocumentObjects
+Imports DocumentObjects.DocumentApplicationSummaryKeys
 Imports WELDATIA.WELDATIAConstants
 
 Namespace WELDATIA

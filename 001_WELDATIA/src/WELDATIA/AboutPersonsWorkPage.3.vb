@@ -1,4 +1,4 @@
-Imports WELDATIA.DocumentObjects
+Imports DocumentObjects
 
 Namespace WELDATIA
 Partial Public Class AboutPersonsWorkPage

@@ -1,10 +1,6 @@
 Option Explicit On
 
-Imports WELDATIA.DocumentObjects
-Imports WELDATIA.Utility.Utility
-Imports WELDATIA.Utility.Validator
-Imports WELDATIA.Utility.ApplicantController
-Imports Utility.Utility
+Imports DocumentObjects
 
 Namespace WELDATIA
     Partial Public Class AboutPersonsWorkPage

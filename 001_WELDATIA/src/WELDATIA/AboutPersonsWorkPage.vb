@@ -93,6 +93,10 @@ Partial Public Class AboutPersonsWorkPage
     Friend WithEvents Label279 As System.Windows.Forms.Label
     Friend WithEvents txtSekComp_5 As System.Windows.Forms.TextBox
     Friend WithEvents Label280 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents txtComp_K1 As System.Windows.Forms.TextBox
+    Private _tabPageManager As TabPageManager
 
 End Class
 End Namespace

@@ -78,5 +78,8 @@ Partial Class AboutPersonsWorkPageOld
     Friend WithEvents Label27 As Label
     Friend WithEvents Label28 As Label
     Friend WithEvents Label29 As Label
+    Friend WithEvents btnCopy4 As Button
+    Friend WithEvents chkRiyou3_A3 As RadioButton
+    Private _tabPageManager As TabPageManager
 End Class
 End Namespace

@@ -1,5 +1,3 @@
-Imports FENLANIXCommonClass
-
 Namespace WELDATIA
 Partial Public Class AboutPersonsWorkPageOld
     Inherits WorkPageFormBase

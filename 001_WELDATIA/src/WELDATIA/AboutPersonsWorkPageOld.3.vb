@@ -598,7 +598,7 @@ Partial Public Class AboutPersonsWorkPageOld
     End Sub
 
     '建築主のコピー
-    Private Sub btnCopy4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopy4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy4.Click
         ' This is the reverse of the A1-to-A3 copy. Running both one after the other leaves the
         ' two blocks equal to whichever block was the source of the first copy.
         txtComp_kana_A1.Text = txtComp_Kana_A3.Text

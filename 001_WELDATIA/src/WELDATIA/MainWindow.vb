@@ -14,7 +14,9 @@ Partial Public Class MainWindow
         ByRef lParam As IntPtr _
         ) As Boolean
     Private Const WM_USER As Integer = &H400
-    Private Const WM_OPENDOCUMENT As Integer = WM_USER + 1
+    ' WM_APP + 1: the WM_USER range carries messages of the window system itself (Mono's X11 driver
+    ' sends WM_USER + 1 when the mouse enters a window), so the window's own message lies above it.
+    Private Const WM_OPENDOCUMENT As Integer = &H8000 + 1
 
     ''' <summary>
     ''' These strings become ToolStripItem names and keys of _menuControls. The MenuMode setter

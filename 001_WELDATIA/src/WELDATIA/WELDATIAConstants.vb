@@ -68,20 +68,27 @@ Public NotInheritable Class WELDATIAConstants
     End Function
 
     ''' <summary>
-    ''' Converts the structure text of another tool's file to the structure names of this program
-    ''' (FixedDatas.ConstructionDetailTypes). A text that names none of them is kept as it is.
+    ''' Converts the structure of another tool's file to the structure names of this program
+    ''' (FixedDatas.ConstructionDetailTypes): a code (ConstructionDetailTypeKeys, 木造 = 1 to
+    ''' 鉄骨鉄筋コンクリート造 = 4), an abbreviation (W, RC, S, SRC) or a name, in full or half width. Any
+    ''' other text is kept as it is (the page matches a text holding "２" and "４" itself).
     ''' </summary>
     Public Shared Function ImportStructureConvert(ByVal value As String) As String
         If value Is Nothing Then Return ""
-        Dim text = StrConv(value.Trim(), VbStrConv.Narrow).ToUpper()
+        Dim text = value.Trim().Normalize(NormalizationForm.FormKC).ToUpper()
+        Dim code As Integer
+        If Integer.TryParse(text, code) AndAlso code > 0 Then
+            Dim item = Belsara.FixedDataObjects.FixedDatas.ConstructionDetailTypes.TryItem(code)
+            If item IsNot Nothing Then Return item.Text
+        End If
         Select Case text
             Case "W", "W造", "木", "木造"
                 Return "木造"
-            Case "RC", "RC造"
+            Case "RC", "RC造", "鉄筋コンクリート造"
                 Return "鉄筋コンクリート造"
-            Case "S", "S造"
+            Case "S", "S造", "鉄骨造"
                 Return "鉄骨造"
-            Case "SRC", "SRC造"
+            Case "SRC", "SRC造", "鉄骨鉄筋コンクリート造"
                 Return "鉄骨鉄筋コンクリート造"
         End Select
         Return value
