@@ -3,6 +3,8 @@
 # "N passed, N failed" line and keeps dotnet test's exit code.
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# Mono's X input method sends the message box a character it fails on; the program takes no IME input here.
+export MONO_WINFORMS_XIM_STYLE=disabled
 dotnet build WELDATIA.sln || exit 1
 log=$(mktemp)
 xvfb-run -a dotnet test tests/Tests.vbproj --no-build 2>&1 | tee "$log"

@@ -200,7 +200,7 @@ Public Class ImportTests
         Using closer As New Timer With {.Interval = 200}
             AddHandler closer.Tick, Sub()
                                         For Each form As Form In Application.OpenForms
-                                            If form IsNot _root.MainWindow Then
+                                            If form.Modal Then
                                                 shown.Add(form.Text)
                                                 form.Close()
                                                 Exit For

@@ -35,17 +35,23 @@ Public Class OutputXmlTests
     End Class
 
     ''' <summary>
-    ''' Message boxes and file dialogs are modal and would block a test: this answers each one that opens, in turn, and keeps its text.
+    ''' Message boxes and file dialogs are modal and would block a test: while a test runs, this answers each one that opens with the
+    ''' next of the answers given, or Cancel, and keeps its text.
     ''' </summary>
     Private NotInheritable Class DialogAnswerer
         Implements IDisposable
-        Private ReadOnly _answers As Queue(Of DialogResult)
+        Private ReadOnly _answers As New Queue(Of DialogResult)
         Private WithEvents _timer As New Timer With {.Interval = 100}
         Public ReadOnly Texts As New List(Of String)
 
-        Public Sub New(ByVal ParamArray answers As DialogResult())
-            _answers = New Queue(Of DialogResult)(answers)
+        Public Sub New()
             _timer.Start()
+        End Sub
+
+        Public Sub Expect(ByVal ParamArray answers As DialogResult())
+            Texts.Clear()
+            _answers.Clear()
+            Array.ForEach(answers, AddressOf _answers.Enqueue)
         End Sub
 
         Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
@@ -66,6 +72,7 @@ Public Class OutputXmlTests
 
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "OutputXmlTests" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _root As TestRoot
+    Private ReadOnly _dialogs As New DialogAnswerer()
 
     Public Sub New()
         Directory.CreateDirectory(_folder)
@@ -73,6 +80,7 @@ Public Class OutputXmlTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        _dialogs.Dispose()
         _root.Close()
         If Directory.Exists(_folder) Then Directory.Delete(_folder, True)
     End Sub
@@ -88,6 +96,8 @@ Public Class OutputXmlTests
         doc.Overview.SetValue(DocumentOverviewKeys.温熱環境地域区分, "6地域")
         doc.Overview.SetValue(DocumentOverviewKeys.延べ面積, "1,234.56")
         doc.Overview.SetValue(DocumentOverviewKeys.範囲_建築物全体, "1")
+        doc.Overview.SetValue(DocumentOverviewKeys.性能基準, "1")
+        doc.Overview.SetValue(DocumentOverviewKeys.一次エネ仕様基準, "1")
         doc.Overview.SetValue(DocumentOverviewKeys.範囲_評価対象住戸, "2")
         doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計_申請者_氏名, "申請 太郎" & ChrW(&HE001))
         Dim design = doc.TemplateDesign
@@ -111,10 +121,10 @@ Public Class OutputXmlTests
     End Function
 
     ''' <summary>
-    ''' Opens the page from its menu command, as the left menu does.
+    ''' Shows the page the way its menu command does, past the checks of the 申請物件概要 page it leaves.
     ''' </summary>
     Private Function ShowPage(ByVal key As WorkPageKeys) As Form
-        _root.Commands.GetWorkPageCommandFromWorkPageKey(key).Click()
+        _root.ActiveDocument.WorkPages(key).Activate(True)
         Application.DoEvents()
         Return _root.ActiveWorkPage.WorkPageForm
     End Function
@@ -126,19 +136,19 @@ Public Class OutputXmlTests
     <Fact>
     Public Sub ApplicationFileHoldsTheDocumentValues()
         Dim doc = OpenTestDocument(False)
-        doc.Properties.DesignReceiptNumber = "12345678"
         Dim page = ShowPage(WorkPageKeys.申請ファイル作成)
-        Dim outputPath = Path.Combine(_folder, "12345678BELS.xml")
+        Dim outputPath = Path.Combine(_folder, "物件ABELS.xml")
         Assert.Equal(outputPath, Find(Of TextBox)(page, "_fileNameTextBox").Text)
+        Find(Of TextBox)(page, "_receiptNumberTextBox").Text = "12345678"
         Find(Of CheckBox)(page, "_openOutputFolderCheckBox").Checked = False
 
-        Using answerer As New DialogAnswerer(DialogResult.Yes, DialogResult.OK)
-            Find(Of Button)(page, "_outputXMLButton").PerformClick()
-            Assert.Equal(2, answerer.Texts.Count)
-            Assert.Contains("1文字の外字を'$#'に置き換えました。", answerer.Texts(1))
-        End Using
+        _dialogs.Expect(DialogResult.Yes, DialogResult.OK)
+        Find(Of Button)(page, "_outputXMLButton").PerformClick()
+        Assert.Equal(2, _dialogs.Texts.Count)
+        Assert.Contains("1文字の外字を'$#'に置き換えました。", _dialogs.Texts(1))
 
         Assert.True(doc.Properties.IsDesignCreatedXML)
+        Assert.Equal("作成済み", Find(Of Label)(page, "_outputXMLStatusLabel").Text)
         Dim xml As New XmlDocument()
         xml.Load(outputPath)
         Dim bels = xml.DocumentElement
@@ -153,6 +163,8 @@ Public Class OutputXmlTests
         Assert.Equal("00100000000", bels.SelectSingleNode("shinsei/sheet3/hani").InnerText)
         Assert.Equal("2025/04上旬", bels.SelectSingleNode("shinsei/sheet3/new_dt").InnerText)
         Assert.Equal("100000000", bels.SelectSingleNode("shinsei/sheet4/youto").InnerText)
+        Assert.Equal("2", bels.SelectSingleNode("shinsei/sheet4/hyouka/hyouka_h").InnerText)
+        Assert.Equal("1", bels.SelectSingleNode("shinsei/sheet4/gaihi/ghyouka_h").InnerText)
         Assert.Equal("0", bels.SelectSingleNode("shinsei/mousikomi/home_page/hp_tname").InnerText)
         Assert.Null(bels.SelectSingleNode("shinsei/mousikomi/henkou"))
         Assert.Equal(2, bels.SelectNodes("setumeisyo/sheet2").Count)
@@ -165,10 +177,9 @@ Public Class OutputXmlTests
         Dim outputPath = Find(Of TextBox)(page, "_fileNameTextBox").Text
         Find(Of TextBox)(page, "_receiptNumberTextBox").Text = "1234567a"
 
-        Using answerer As New DialogAnswerer(DialogResult.OK)
-            Find(Of Button)(page, "_outputXMLButton").PerformClick()
-            Assert.Equal({"受付番号は8桁の数字を入力してください。"}, answerer.Texts)
-        End Using
+        _dialogs.Expect(DialogResult.OK)
+        Find(Of Button)(page, "_outputXMLButton").PerformClick()
+        Assert.Equal({"受付番号は8桁の数字を入力してください。"}, _dialogs.Texts)
 
         Assert.False(File.Exists(outputPath))
         Assert.False(doc.Properties.IsDesignCreatedXML)
@@ -178,11 +189,13 @@ Public Class OutputXmlTests
     Public Sub ApplicationDateBeforeApril2024BlocksTheFile()
         Dim doc = OpenTestDocument(False)
         doc.TemplateDesign.SetValue(DocumentDesignKeys.第一面一名_申請日, "2024/03/31")
-        Using answerer As New DialogAnswerer(DialogResult.OK)
-            Dim page = ShowPage(WorkPageKeys.申請ファイル作成)
-            Assert.False(Find(Of Button)(page, "_outputXMLButton").Enabled)
-            Assert.Contains("申請日が2024年4月1日より前の日付になっています。", answerer.Texts.Single())
-        End Using
+        doc.TemplateDesign.SetValue(DocumentDesignKeys.第三面_不動産ID不動産番号13桁, "1234567890123456789")
+        _dialogs.Expect(DialogResult.OK)
+        Dim page = ShowPage(WorkPageKeys.申請ファイル作成)
+        Assert.False(Find(Of Button)(page, "_outputXMLButton").Enabled)
+        Dim lines = _dialogs.Texts.Single().Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Contains("申請日が2024年4月1日より前の日付になっています。", lines(0))
+        Assert.Contains("不動産IDの記載が異常です。", lines(1))
     End Sub
 
     <Fact>
@@ -192,23 +205,23 @@ Public Class OutputXmlTests
         Dim newPath = Path.Combine(_folder, "物件A_変更BELS_1.weldatia")
         Assert.Equal(newPath, Find(Of TextBox)(page, "_fileNameTextBox").Text)
 
-        Using answerer As New DialogAnswerer(DialogResult.Yes)
-            Find(Of Button)(page, "_startModifyButton").PerformClick()
-            ' The new file is opened by the message posted to the main window, after the click has returned.
-            Assert.Null(_root.ActiveDocument)
-            Dim until = DateTime.Now.AddSeconds(10)
-            While _root.ActiveDocument Is Nothing AndAlso DateTime.Now < until
-                Application.DoEvents()
-            End While
-            Assert.Single(answerer.Texts)
-        End Using
+        ' Yes to saving the changes the pages stored, then Yes to starting the change.
+        _dialogs.Expect(DialogResult.Yes, DialogResult.Yes)
+        Find(Of Button)(page, "_startModifyButton").PerformClick()
+        ' The new file is opened by the message posted to the main window, after the click has returned.
+        Assert.Null(_root.ActiveDocument)
+        Dim until = DateTime.Now.AddSeconds(10)
+        While _root.ActiveDocument Is Nothing AndAlso DateTime.Now < until
+            Application.DoEvents()
+        End While
+        Assert.Contains("BELS変更申請を開始します。", _dialogs.Texts.Last())
 
         Dim opened = _root.ActiveDocument
         Assert.Equal(newPath, opened.FilePath)
         Assert.True(opened.Properties.IsModifiedBELS)
         Assert.False(opened.Properties.IsDesignCreatedXML)
         Assert.Equal(1, opened.Alteration.GetIntValue(DocumentAlterationKeys.設計_回数))
-        Assert.Contains("IsModifiedBELS=""False""", File.ReadAllText(Path.Combine(_folder, "物件A.weldatia")))
+        Assert.DoesNotContain("IsModifiedBELS", File.ReadAllText(Path.Combine(_folder, "物件A.weldatia")))
     End Sub
 
 End Class

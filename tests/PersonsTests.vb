@@ -12,7 +12,7 @@ Imports WELDATIA
 Public Class PersonsTests
     Implements IDisposable
 
-    ''' <summary>The program as Root.Run sets it up, with its main window shown on a new document.</summary>
+    ''' <summary>The program as Root.Run sets it up; showing the main window opens a new document.</summary>
     Private Class ProgramRoot
         Inherits Root
         Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "PersonsTests" & Guid.NewGuid().ToString("N"))
@@ -26,10 +26,10 @@ Public Class PersonsTests
             _documents = New Documents(Me)
             _commands = New CommandObjects.Commands(Me)
             _commonDatas = OpenCommonData(Me)
+            _winOsVersion = New WinOSVersion()
             _dialogs = New DialogObjects.Dialogs(Me)
             _mainWindow = New MainWindow(Me, "")
             _mainWindow.Show()
-            _mainWindow.OpenDocument("", True)
         End Sub
         Public Sub Close()
             _mainWindow.Dispose()

@@ -70,7 +70,7 @@ Public Class clsValueCheck
             ' Number, hyphen and code give 13 + 1 + 4 = 18 bytes, so anything longer cannot be a
             ' well-formed property ID.
             If WELDATIAConstants.LenB(wCheck) > 18 Then
-                strMsg = "・申請書第三面　不動産IDの記載が異常です。確認してください(最大18文字) 不動産ID =「不動産番号(13桁)-特定コード(4桁)」"
+                strMsg = If(strMsg.Length > 0, strMsg & vbCrLf, strMsg) & "・申請書第三面　不動産IDの記載が異常です。確認してください(最大18文字) 不動産ID =「不動産番号(13桁)-特定コード(4桁)」"
             End If
 
             wCheck = _root.ActiveDocument.TemplateDesign.GetValue(DocumentDesignKeys.第三面_新築竣工時期_年)

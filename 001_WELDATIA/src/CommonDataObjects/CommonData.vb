@@ -218,8 +218,8 @@ Namespace CommonDataObjects
         ' block. It is reported as False with a cleared structure.
         Try
             fileDataInfo.RootName = xmlDocument.DocumentElement.Name
-            fileDataInfo.DataID = xmlDocument.DocumentElement.Attributes.Item(CommonData.FileTypes.IDName).Value
-            fileDataInfo.DataVersion = xmlDocument.DocumentElement.Attributes.Item(CommonData.FileTypes.VersionName).Value
+            fileDataInfo.DataID = xmlDocument.DocumentElement.Attributes(CommonData.FileTypes.IDName).Value
+            fileDataInfo.DataVersion = xmlDocument.DocumentElement.Attributes(CommonData.FileTypes.VersionName).Value
         Catch
             fileDataInfo = Nothing
             result = False

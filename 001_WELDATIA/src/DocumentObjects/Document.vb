@@ -764,6 +764,7 @@ Namespace DocumentObjects
                     If Not cancelAddHistry Then
                         Me.FilePath = filePath
                         _isReadOnly = False
+                        _openAtReadOnly = False
                         If filePath <> _tempFilePath Then
                             _ownerCollection.AddFileAccessHistry(filePath)
                         End If

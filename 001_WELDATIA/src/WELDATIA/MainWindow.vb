@@ -882,6 +882,8 @@ Partial Public Class MainWindow
         Me.Size = root.AppConfig.LoadFormSize(Me)
         Me.Location = New Point((screenSize.Width - Me.Size.Width) \ 2, (screenSize.Height - Me.Size.Height) \ 2)
         Me.Location = root.AppConfig.LoadFormLocation(Me)
+        ' The designer's CenterScreen would move the window from the location set here when shown.
+        Me.StartPosition = FormStartPosition.Manual
         root.AppConfig.SetFormPosInScreen(Me)
         ' The saved state is applied only in Shown. A minimized state becomes Normal so the window
         ' never starts minimized.

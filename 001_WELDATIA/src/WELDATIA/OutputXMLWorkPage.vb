@@ -153,20 +153,21 @@ Public Class OutputXMLWorkPage
                 End If
             End If
 
+            '受付番号保持
+            _document.Properties.DesignReceiptNumber = _receiptNumberTextBox.Text.Trim
+
             'XMLファイル出力開始
             Dim outputXml As New DocumentObjects.OutputXmlDocument(_root)
             ' The created flag is set only when the file was written.
             If outputXml.OutputXmlFile(outputFilePath) = True Then
                 '出力成功
                 _root.ActiveDocument.Properties.IsDesignCreatedXML = True
+                RefreshOutputXMLStatus()
                 'フォルダを開く場合
                 If _openOutputFolderCheckBox.Checked = True Then
                     System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(outputFilePath))
                 End If
             End If
-
-            '受付番号保持
-            _document.Properties.DesignReceiptNumber = _receiptNumberTextBox.Text.Trim
 
         End If
 

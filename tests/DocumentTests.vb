@@ -1,0 +1,181 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports DocumentObjects
+Imports WELDATIA
+
+''' <summary>
+''' The document jobs: save, open (the way the menu, recent files, a drop and the command line open a file), the version checks, and
+''' the import of an application .xml.
+''' </summary>
+Public Class DocumentTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' A Root built the way Root.Run builds it, up to the main window, without the message loop.
+    ''' </summary>
+    Private Class TestRoot
+        Inherits Root
+        Public Sub New(ByVal folder As String)
+            MyBase.New(New String() {})
+            Belsara.FixedDataObjects.FixedDatas.Load()
+            _appConfig = New AppConfig(folder, False)
+            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
+            _documents = New Documents(Me)
+            _commands = New CommandObjects.Commands(Me)
+            _winOsVersion = New WinOSVersion()
+            _dialogs = New DialogObjects.Dialogs(Me)
+            _mainWindow = New MainWindow(Me, "")
+        End Sub
+        Public Sub Close()
+            If ActiveDocument IsNot Nothing Then
+                ActiveDocument.UnLockDocumentFile()
+                ActiveDocument.Close(False)
+            End If
+            _mainWindow.Dispose()
+            _documents.Dispose()
+            _appConfig.Dispose()
+            _temporaryFiles.Dispose()
+        End Sub
+    End Class
+
+    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "DocumentTests" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _root As TestRoot
+    ''' <summary>
+    ''' Dialogs are modal: while a test runs, a save dialog gets _savePath typed in and its save button clicked, and a message box
+    ''' is closed with OK and its text kept.
+    ''' </summary>
+    Private WithEvents _answerTimer As New Timer With {.Interval = 100}
+    Private ReadOnly _messages As New List(Of String)
+    Private _savePath As String = ""
+
+    Public Sub New()
+        Directory.CreateDirectory(_folder)
+        _root = New TestRoot(_folder)
+        _root.MainWindow.Show()
+        _answerTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _answerTimer.Dispose()
+        _root.Close()
+        If Directory.Exists(_folder) Then Directory.Delete(_folder, True)
+    End Sub
+
+    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs) Handles _answerTimer.Tick
+        For Each f As Form In Application.OpenForms
+            If Not (f.Modal AndAlso f.Visible) Then Continue For
+            Dim fileName = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Text.EndsWith(Document.DefaultFileExtension))
+            If fileName IsNot Nothing Then
+                fileName.Text = _savePath
+                f.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick()
+            Else
+                Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                _messages.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
+                f.DialogResult = DialogResult.OK
+            End If
+            Exit For
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SavedDocumentOpensWithItsValuesLockedAndInRecentFiles()
+        Dim filePath = Path.Combine(_folder, "物件A.weldatia")
+        Dim doc As Document = _root.Documents.Add()
+        doc.Properties.SubjectName = "物件A"
+        doc.Overview.SetValue(DocumentOverviewKeys.地名市区郡, "千代田区")
+        doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計_申請者_会社名, "株式会社A")
+        doc.TemplateDesign.SetValue(DocumentDesignKeys.第三面_新築竣工時期, "2025/04")
+        doc.Alteration.SetValue(DocumentAlterationKeys.設計_回数, "2")
+        doc.FilePath = filePath
+        Assert.True(doc.Save())
+        doc.Close(False)
+
+        ' The way the open command, a recent-files item, a dropped file and the command line open it.
+        Assert.True(_root.MainWindow.OpenDocument(filePath, False))
+        Dim opened = _root.ActiveDocument
+        Assert.NotSame(doc, opened)
+        Assert.Equal(filePath, opened.FilePath)
+        Assert.Equal("物件A", opened.Properties.SubjectName)
+        Assert.Equal("千代田区", opened.Overview.GetValue(DocumentOverviewKeys.地名市区郡))
+        Assert.Equal("株式会社A", opened.ApplicationSummary.GetValue(DocumentApplicationSummaryKeys.設計_申請者_会社名))
+        Assert.Equal("2025/04", opened.TemplateDesign.GetValue(DocumentDesignKeys.第三面_新築竣工時期))
+        Assert.Equal(2, opened.Alteration.GetIntValue(DocumentAlterationKeys.設計_回数))
+        Assert.True(opened.Saved)
+        Assert.Equal(filePath, _root.Documents.FileAccessHistrys(0))
+        Assert.Equal(filePath, _root.AppConfig.GetFileAccessHistry(1))
+        Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
+
+        ' Save writes to the same file again and keeps it locked.
+        opened.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計_申請者_会社名, "株式会社C")
+        Assert.False(opened.Saved)
+        _root.Commands.Save.Click()
+        Assert.True(opened.Saved)
+        Assert.Contains("株式会社C", File.ReadAllText(filePath))
+        Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
+        Assert.Empty(_messages)
+    End Sub
+
+    <Fact>
+    Public Sub FileHeldElsewhereOpensReadOnlyAndIsSavedAsAnotherFile()
+        Dim filePath = Path.Combine(_folder, "物件C.weldatia")
+        Dim doc As Document = _root.Documents.Add()
+        doc.Properties.SubjectName = "物件C"
+        doc.FilePath = filePath
+        Assert.True(doc.Save())
+        doc.Close(False)
+
+        Using other As New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            _root.Documents.ActiveItem = _root.Documents.Open(filePath)
+            Assert.True(_root.ActiveDocument.IsReadOnly)
+            Assert.Equal({"物件ファイルは既に他プロセスで開かれているため、" & vbCrLf & "読み取り専用で開きます。"}, _messages)
+            _messages.Clear()
+            _root.Commands.Save.Click()
+            Assert.Equal({"'" & filePath & "' は読み取り専用ですので、保存できません。" & Environment.NewLine & "「名前を付けて保存」で新しいファイル名で保存してください。"}, _messages)
+        End Using
+
+        ' Save As writes another file, which is then the document's own: Save writes to it.
+        _messages.Clear()
+        _savePath = Path.Combine(_folder, "物件D.weldatia")
+        _root.Commands.SaveAs.Click()
+        Assert.Equal(_savePath, _root.ActiveDocument.FilePath)
+        Assert.False(_root.ActiveDocument.IsReadOnly)
+        Assert.Equal(_savePath, _root.Documents.FileAccessHistrys(0))
+        _root.ActiveDocument.Properties.SubjectName = "物件D"
+        _root.Commands.Save.Click()
+        Assert.Empty(_messages)
+        Assert.Contains("SubjectName=""物件D""", File.ReadAllText(_savePath))
+        Assert.Contains("SubjectName=""物件C""", File.ReadAllText(filePath))
+    End Sub
+
+    <Fact>
+    Public Sub FileOfAnotherMajorVersionIsRefused()
+        For Each version In {"2.00.0000", "0.90.0000"}
+            Dim filePath = Path.Combine(_folder, "v" & version & ".weldatia")
+            File.WriteAllText(filePath, "<Document DataID=""WELDATIA"" DataVersion=""" & version & """><Datas><Properties SubjectName=""X"" /></Datas></Document>")
+            _messages.Clear()
+            Assert.Null(_root.Documents.Open(filePath))
+            Assert.Equal({"ファイルバージョン" & version & "のファイルはサポートされていないため、" & vbCr & "このプログラムからは開けません。"}, _messages)
+        Next
+        Assert.Empty(_root.Documents.FileAccessHistrys)
+    End Sub
+
+    <Fact>
+    Public Sub ApplicationXmlIsImportedAsNewUnsavedDocument()
+        Dim xmlPath = Path.Combine(_folder, "申請.xml")
+        File.WriteAllText(xmlPath, "<bels><shinsei><basic_info><ken>1</ken><t_name>物件B</t_name></basic_info>" &
+                          "<shinsei_gaiyou><shinseisya><kaisya>株式会社B</kaisya></shinseisya></shinsei_gaiyou>" &
+                          "<sheet3><syozaichi><address2>港区</address2></syozaichi><chiiki>6</chiiki><new_dt>2025/04</new_dt></sheet3>" &
+                          "</shinsei></bels>")
+        Assert.True(_root.MainWindow.OpenDocument(xmlPath, False))
+        Dim doc = _root.ActiveDocument
+        Assert.Equal("", doc.FilePath)
+        Assert.Equal("物件B", doc.Properties.SubjectName)
+        Assert.Equal("株式会社B", doc.ApplicationSummary.GetValue(DocumentApplicationSummaryKeys.設計_申請者_会社名))
+        Assert.Equal("港区", doc.Overview.GetValue(DocumentOverviewKeys.地名市区郡))
+        Assert.Equal("6地域", doc.Overview.GetValue(DocumentOverviewKeys.温熱環境地域区分))
+        Assert.Equal("2025/04", doc.TemplateDesign.GetValue(DocumentDesignKeys.第三面_新築竣工時期))
+        Assert.Empty(_root.Documents.FileAccessHistrys)
+        Assert.Empty(_messages)
+    End Sub
+
+End Class

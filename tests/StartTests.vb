@@ -1,0 +1,95 @@
+Imports WELDATIA
+
+''' <summary>
+''' The start job: Root's real classes under the virtual display, with the settings in a
+''' temporary data folder.
+''' </summary>
+Public Class StartTests
+
+    ''' <summary>
+    ''' Runs the program as Program.Main does, calls check once the main window is up, then ends
+    ''' the message loop as an application exit does.
+    ''' </summary>
+    Friend Shared Sub RunProgram(ByVal dataHome As String, ByVal check As Action(Of Root))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
+        Dim root As New Root(New String() {})
+        Dim failure As Exception = Nothing
+        Dim timer As New Timer() With {.Interval = 500}
+        Dim answer As New Timer() With {.Interval = 300}
+        AddHandler answer.Tick, Sub() ClickDialogButton(DialogResult.Yes)
+        AddHandler timer.Tick, Sub()
+                                   If root.MainWindow Is Nothing OrElse root.ActiveDocument Is Nothing Then Return
+                                   timer.Stop()
+                                   Try
+                                       check(root)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   ' The user's exit: 終了 asks, and the answer is Yes.
+                                   answer.Start()
+                                   root.MainWindow.Close()
+                               End Sub
+        timer.Start()
+        root.Run()
+        timer.Dispose()
+        answer.Dispose()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>
+    ''' Answers an open message box as a user would, by clicking its button for the result.
+    ''' </summary>
+    Friend Shared Sub ClickDialogButton(ByVal result As DialogResult)
+        For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not form.GetType().Name.Contains("MessageBox") Then Continue For
+            For Each button In form.Controls.OfType(Of Button)()
+                If button.DialogResult = result OrElse button.Text = result.ToString() Then
+                    button.PerformClick()
+                    Return
+                End If
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartOpensNewDocumentOnOverviewAndKeepsSettings()
+        Dim dataHome = Path.Combine(Path.GetTempPath(), "weldatia-start-" & Guid.NewGuid().ToString("N"))
+        Dim shown As WorkPageKeys = WorkPageKeys.None
+        Dim subject = ""
+        RunProgram(dataHome, Sub(root)
+                                 shown = root.ActiveWorkPage.Key
+                                 subject = root.ActiveDocument.Text
+                                 Assert.True(root.MainWindow.Visible)
+                                 Assert.True(root.ActiveWorkPage.WorkPageForm.Visible)
+                                 Assert.Same(root.MainWindow.WorkPagePane, root.ActiveWorkPage.WorkPageForm.Parent)
+                                 root.MainWindow.Bounds = New Rectangle(40, 30, 900, 640)
+                             End Sub)
+        Assert.Equal(WorkPageKeys.申請物件概要, shown)
+        Assert.Equal("物件1", subject)
+        Dim folder = Path.Combine(dataHome, "WELDATIA")
+        Assert.True(File.Exists(Path.Combine(folder, "Program.config")))
+        Assert.True(File.Exists(Path.Combine(folder, "WELDATIA Common File.eriasu")))
+        ' The next start puts the window where it was left.
+        Dim bounds As Rectangle
+        RunProgram(dataHome, Sub(root) bounds = root.MainWindow.Bounds)
+        Assert.Equal(New Rectangle(40, 30, 900, 640), bounds)
+    End Sub
+
+    <Fact>
+    Public Sub WorkPageCommandSwitchesPages()
+        Dim dataHome = Path.Combine(Path.GetTempPath(), "weldatia-start-" & Guid.NewGuid().ToString("N"))
+        Dim keys As New List(Of WorkPageKeys)
+        RunProgram(dataHome, Sub(root)
+                                 Dim pages = root.ActiveDocument.WorkPages
+                                 ' The persons page asks nothing when it is left.
+                                 pages(WorkPageKeys.申請者等の概要).Activate(False)
+                                 keys.Add(root.ActiveWorkPage.Key)
+                                 root.Commands.GetWorkPageCommandFromWorkPageKey(WorkPageKeys.申請物件概要).Click()
+                                 keys.Add(root.ActiveWorkPage.Key)
+                                 Assert.True(pages(WorkPageKeys.申請物件概要).WorkPageForm.Visible)
+                                 Assert.False(pages(WorkPageKeys.申請者等の概要).WorkPageForm.Visible)
+                             End Sub)
+        Assert.Equal(New WorkPageKeys() {WorkPageKeys.申請者等の概要, WorkPageKeys.申請物件概要}, keys.ToArray())
+    End Sub
+
+End Class
