@@ -7,7 +7,7 @@ export MONO_IOMAP=all
 export MONO_WINFORMS_XIM_STYLE=disabled
 dotnet build WELDATIA.sln || exit 1
 log=$(mktemp)
-xvfb-run -a dotnet test tests/Tests.vbproj --no-build 2>&1 | tee "$log"
+timeout 2400 xvfb-run -a dotnet test tests/Tests.vbproj --no-build 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
 passed=$(grep -Eo 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
 failed=$(grep -Eo 'Failed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')

@@ -26,7 +26,10 @@ Public Class OutputXmlTests
             _mainWindow = New MainWindow(Me, "")
         End Sub
         Public Sub Close()
-            If ActiveDocument IsNot Nothing Then ActiveDocument.Close(False)
+            If ActiveDocument IsNot Nothing Then
+                ActiveDocument.UnLockDocumentFile()
+                ActiveDocument.Close(False)
+            End If
             _mainWindow.Dispose()
             _documents.Dispose()
             _appConfig.Dispose()

@@ -7,7 +7,7 @@ Imports WELDATIA
 ''' <summary>
 ''' The 申請者等の概要 page (J11, J12): the parties through the document, registering a party in the
 ''' common data and referencing it back through PersonDialog, a クリア button, the person tabs and the
-''' common-data file. The page is opened from its menu command on a new document.
+''' common-data file, on the new document the program opens at its start.
 ''' </summary>
 Public Class PersonsTests
     Implements IDisposable
@@ -55,9 +55,10 @@ Public Class PersonsTests
     Private ReadOnly _page As WorkPageFormBase
 
     Public Sub New()
-        _root.Commands.GetWorkPageCommandFromWorkPageKey(WorkPageKeys.申請者等の概要).Click()
-        Application.DoEvents()
-        _page = _root.ActiveWorkPage.WorkPageForm
+        ' As the left menu does once the 申請物件概要 page lets it go.
+        Dim workPage = _root.ActiveDocument.WorkPages(WorkPageKeys.申請者等の概要)
+        workPage.Activate(True)
+        _page = workPage.WorkPageForm
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -79,22 +80,34 @@ Public Class PersonsTests
         GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Find(Of Button)(_page, name), {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs action and hands the dialog it opens to onDialog.</summary>
-    Private Shared Sub WithDialog(ByVal action As Action, ByVal onDialog As Action(Of Form))
-        Dim handled As Boolean = False
+    ''' <summary>
+    ''' Runs action and hands the PersonDialog it opens to onDialog; message boxes are answered OK and
+    ''' their texts returned.
+    ''' </summary>
+    Private Shared Function WithDialog(ByVal action As Action, ByVal onDialog As Action(Of Form)) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim handled As New HashSet(Of Form)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
-                    Dim dialog = Application.OpenForms.OfType(Of DialogObjects.PersonDialog).FirstOrDefault(Function(f) f.Visible)
-                    If handled OrElse dialog Is Nothing Then Return
-                    handled = True
-                    onDialog(dialog)
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If Not f.Visible OrElse Not f.Modal OrElse handled.Contains(f) Then Continue For
+                        handled.Add(f)
+                        If TypeOf f Is DialogObjects.PersonDialog Then
+                            onDialog(f)
+                        Else
+                            messages.AddRange(f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly).
+                                              Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))).Where(Function(x) Not String.IsNullOrEmpty(x)))
+                            f.DialogResult = DialogResult.OK
+                        End If
+                    Next
                 End Sub
             timer.Start()
             action()
         End Using
-        Assert.True(handled)
-    End Sub
+        Assert.Contains(handled, Function(f) TypeOf f Is DialogObjects.PersonDialog)
+        Return messages
+    End Function
 
     <Fact>
     Public Sub PartiesAreStoredAndRefreshedThroughTheDocument()
@@ -102,7 +115,7 @@ Public Class PersonsTests
         Find(Of MaskedTextBox)(_page, "txtZip_A1").Text = "1000001"
         Find(Of RadioButton)(_page, "chkRiyou3_A3").Checked = True
         Find(Of ComboBox)(_page, "cmbSekShikaku_2").Text = "二級"
-        Find(Of TextBox)(_page, "txtSekouKyokaNo_3").Text = "12345"
+        Find(Of TextBox)(_page, "txtSekShikakuNo_3").Text = "12345"
         Find(Of TextBox)(_page, "txtBikouSek2").Text = "補助なし"
         _page.StorePage()
 
@@ -110,7 +123,7 @@ Public Class PersonsTests
         Assert.Equal("100-0001", Summary.GetValue(DocumentApplicationSummaryKeys.設計_申請者_郵便番号))
         Assert.Equal("3", Summary.GetValue(DocumentApplicationSummaryKeys.設計_建築主_利用関係))
         Assert.Equal("二級", Summary.GetValue(DocumentApplicationSummaryKeys.設計_設計者2_建築士資格))
-        Assert.Equal("12345", Summary.GetValue(DocumentApplicationSummaryKeys.設計_工事施工者3_許可登録番号))
+        Assert.Equal("12345", Summary.GetValue(DocumentApplicationSummaryKeys.設計_設計者3_建築士登録番号))
         Assert.Equal("補助なし", Summary.GetValue(DocumentApplicationSummaryKeys.設計_備考2))
         ' A 二級建築士 is registered with a governor, not the minister.
         Dim touroku = Find(Of ComboBox)(_page, "cmbSekShikakuTouroku_2")
@@ -162,6 +175,23 @@ Public Class PersonsTests
         Assert.Equal("大阪府", Find(Of ComboBox)(_page, "cmbShinAdd_3_1").Text)
         Assert.Equal("1-2-3", Find(Of TextBox)(_page, "txtShinAdd_3_4").Text)
         Assert.Equal("06-1111-2222", Find(Of TextBox)(_page, "txtShinTel_3").Text)
+    End Sub
+
+    <Fact>
+    Public Sub NoMoreThanTheLimitOfOneTypeIsRegistered()
+        Dim companies = _root.CommonData.RegisteredCompanies
+        For i = 1 To companies.MaxRecordOfType
+            companies.Add().CompanyData = New RegisteredCompany.CompanyStructClass With {.Type = RegisteredCompany.ReferenceTypes.代理者, .Index = i, .会社名 = "代理" & i}
+        Next
+        Find(Of TextBox)(_page, "txtComp_A2").Text = "代理事務所"
+        Dim messages = WithDialog(Sub() Click("btnSave2"),
+                                  Sub(dialog)
+                                      Find(Of Button)(dialog, "_saveButton").PerformClick()
+                                      Find(Of Button)(dialog, "_cancelButton").PerformClick()
+                                  End Sub)
+        Assert.Equal({"代理者は 30 件まで登録できます。上書きする登録を一覧から選んでください。"}, messages)
+        Assert.Equal(companies.MaxRecordOfType, companies.Count)
+        Assert.DoesNotContain(companies, Function(c) c.CompanyData.会社名 = "代理事務所")
     End Sub
 
     <Fact>
