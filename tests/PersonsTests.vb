@@ -185,10 +185,12 @@ Public Class PersonsTests
         Next
         Find(Of TextBox)(_page, "txtComp_A2").Text = "代理事務所"
         Dim messages = WithDialog(Sub() Click("btnSave2"),
-                                  Sub(dialog)
-                                      Find(Of Button)(dialog, "_saveButton").PerformClick()
-                                      Find(Of Button)(dialog, "_cancelButton").PerformClick()
-                                  End Sub)
+                                  Sub(dialog) dialog.BeginInvoke(
+                                      Sub()
+                                          ' Posted, so that the timer is free to answer the message box.
+                                          Find(Of Button)(dialog, "_saveButton").PerformClick()
+                                          Find(Of Button)(dialog, "_cancelButton").PerformClick()
+                                      End Sub))
         Assert.Equal({"代理者は 30 件まで登録できます。上書きする登録を一覧から選んでください。"}, messages)
         Assert.Equal(companies.MaxRecordOfType, companies.Count)
         Assert.DoesNotContain(companies, Function(c) c.CompanyData.会社名 = "代理事務所")
