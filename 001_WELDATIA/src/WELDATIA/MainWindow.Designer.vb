@@ -487,6 +487,7 @@ Partial Class MainWindow
         Me._zoomInToolStripButton.Margin = New System.Windows.Forms.Padding(0, 1, 6, 2)
         Me._zoomInToolStripButton.Name = "_zoomInToolStripButton"
         Me._zoomInToolStripButton.Size = New System.Drawing.Size(23, 22)
+        Me._zoomInToolStripButton.Text = ""
         '
         '_zoomOutToolStripButton
         '
@@ -496,6 +497,7 @@ Partial Class MainWindow
         Me._zoomOutToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me._zoomOutToolStripButton.Name = "_zoomOutToolStripButton"
         Me._zoomOutToolStripButton.Size = New System.Drawing.Size(23, 22)
+        Me._zoomOutToolStripButton.Text = ""
         '
         '_scaleToolStripComboBox
         '
