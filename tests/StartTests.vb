@@ -7,8 +7,8 @@ Imports WELDATIA
 Public Class StartTests
 
     ''' <summary>
-    ''' Runs the program as Program.Main does, calls check once the main window is up, then ends
-    ''' the message loop as an application exit does.
+    ''' Runs the program as Program.Main does, calls check once the main window is up, then exits
+    ''' through the window's close. Message boxes on the way are answered Yes, or OK.
     ''' </summary>
     Friend Shared Sub RunProgram(ByVal dataHome As String, ByVal check As Action(Of Root))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
@@ -20,13 +20,13 @@ Public Class StartTests
         AddHandler timer.Tick, Sub()
                                    If root.MainWindow Is Nothing OrElse root.ActiveDocument Is Nothing Then Return
                                    timer.Stop()
+                                   answer.Start()
                                    Try
                                        check(root)
                                    Catch ex As Exception
                                        failure = ex
                                    End Try
                                    ' The user's exit: 終了 asks, and the answer is Yes.
-                                   answer.Start()
                                    root.MainWindow.Close()
                                End Sub
         timer.Start()
@@ -37,17 +37,15 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' Answers an open message box as a user would, by clicking its button for the result.
+    ''' Answers an open message box as a user would, with the result of one of its buttons.
     ''' </summary>
     Friend Shared Sub ClickDialogButton(ByVal result As DialogResult)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not form.GetType().Name.Contains("MessageBox") Then Continue For
-            For Each button In form.Controls.OfType(Of Button)()
-                If button.DialogResult = result OrElse button.Text = result.ToString() Then
-                    button.PerformClick()
-                    Return
-                End If
-            Next
+            ' A box without that button (a plain message) is answered with its OK.
+            Dim hasButton = form.Controls.OfType(Of Button).Any(Function(b) b.Text = result.ToString())
+            form.DialogResult = If(hasButton, result, DialogResult.OK)
+            Return
         Next
     End Sub
 
@@ -88,8 +86,13 @@ Public Class StartTests
                                  keys.Add(root.ActiveWorkPage.Key)
                                  Assert.True(pages(WorkPageKeys.申請物件概要).WorkPageForm.Visible)
                                  Assert.False(pages(WorkPageKeys.申請者等の概要).WorkPageForm.Visible)
+                                 ' The other WinForms pages of the left menu.
+                                 For Each key In {WorkPageKeys.申請ファイル作成, WorkPageKeys.変更設計の開始}
+                                     pages(key).Activate(False)
+                                     keys.Add(root.ActiveWorkPage.Key)
+                                 Next
                              End Sub)
-        Assert.Equal(New WorkPageKeys() {WorkPageKeys.申請者等の概要, WorkPageKeys.申請物件概要}, keys.ToArray())
+        Assert.Equal(New WorkPageKeys() {WorkPageKeys.申請者等の概要, WorkPageKeys.申請物件概要, WorkPageKeys.申請ファイル作成, WorkPageKeys.変更設計の開始}, keys.ToArray())
     End Sub
 
 End Class
