@@ -65,7 +65,13 @@ Public Class WorkPage
         End If
         pages.ActiveItem = Me
         pages.SelectedWorkPageKey = Key
-        _workPageForm.RefreshPage()
+        Try
+            _workPageForm.RefreshPage()
+        Catch ex As TypeLoadException
+            ' A page built on WPF can't be loaded where WPF is missing (Mono); it stays empty, and
+            ' the other pages remain usable.
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
         _workPageForm.Visible = True
         _workPageForm.BringToFront()
         Dim first = _workPageForm.GetFirstActiveControl(_workPageForm)
