@@ -10,36 +10,13 @@ Imports DocumentObjects
 Public Class AboutBuildingTests
     Implements IDisposable
 
-    ''' <summary>A Root built as Root.Run builds it, without common data, splash and message loop.</summary>
-    Private Class PageRoot
-        Inherits Root
-        Public Sub New(ByVal folder As String)
-            MyBase.New(New String() {})
-            Belsara.FixedDataObjects.FixedDatas.Load()
-            _appConfig = New AppConfig(folder, False)
-            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-            _documents = New Documents(Me)
-            _commands = New CommandObjects.Commands(Me)
-            _winOsVersion = New WinOSVersion()
-            _dialogs = New DialogObjects.Dialogs(Me)
-            _mainWindow = New MainWindow(Me, "")
-        End Sub
-        Public Sub Close()
-            _mainWindow.Dispose()
-            _documents.Dispose()
-            _appConfig.Dispose()
-            _temporaryFiles.Dispose()
-        End Sub
-    End Class
-
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "AboutBuildingTests" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _root As PageRoot
+    Private ReadOnly _root As TestRoot
     Private ReadOnly _doc As Document
     Private ReadOnly _page As WorkPageFormBase
 
     Public Sub New()
-        Directory.CreateDirectory(_folder)
-        _root = New PageRoot(_folder)
+        _root = New TestRoot(_folder)
         _doc = _root.Documents.Add()
         _root.Documents.ActiveItem = _doc
         Dim workPage = _doc.WorkPages(WorkPageKeys.申請物件概要)
@@ -49,7 +26,6 @@ Public Class AboutBuildingTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _root.Close()
-        Directory.Delete(_folder, True)
     End Sub
 
     Private Function C(Of T As Control)(ByVal form As Form, ByVal name As String) As T

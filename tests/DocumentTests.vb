@@ -10,34 +10,6 @@ Imports WELDATIA
 Public Class DocumentTests
     Implements IDisposable
 
-    ''' <summary>
-    ''' A Root built the way Root.Run builds it, up to the main window, without the message loop.
-    ''' </summary>
-    Private Class TestRoot
-        Inherits Root
-        Public Sub New(ByVal folder As String)
-            MyBase.New(New String() {})
-            Belsara.FixedDataObjects.FixedDatas.Load()
-            _appConfig = New AppConfig(folder, False)
-            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-            _documents = New Documents(Me)
-            _commands = New CommandObjects.Commands(Me)
-            _winOsVersion = New WinOSVersion()
-            _dialogs = New DialogObjects.Dialogs(Me)
-            _mainWindow = New MainWindow(Me, "")
-        End Sub
-        Public Sub Close()
-            If ActiveDocument IsNot Nothing Then
-                ActiveDocument.UnLockDocumentFile()
-                ActiveDocument.Close(False)
-            End If
-            _mainWindow.Dispose()
-            _documents.Dispose()
-            _appConfig.Dispose()
-            _temporaryFiles.Dispose()
-        End Sub
-    End Class
-
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "DocumentTests" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _root As TestRoot
     ''' <summary>
@@ -49,7 +21,6 @@ Public Class DocumentTests
     Private _savePath As String = ""
 
     Public Sub New()
-        Directory.CreateDirectory(_folder)
         _root = New TestRoot(_folder)
         _root.MainWindow.Show()
         _answerTimer.Start()
@@ -58,7 +29,6 @@ Public Class DocumentTests
     Public Sub Dispose() Implements IDisposable.Dispose
         _answerTimer.Dispose()
         _root.Close()
-        If Directory.Exists(_folder) Then Directory.Delete(_folder, True)
     End Sub
 
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs) Handles _answerTimer.Tick

@@ -14,31 +14,16 @@ Public Class ImportTests
     ''' <summary>The program as Root.Run sets it up (without common data and message loop); showing the
     ''' main window opens a new document on 申請物件概要.</summary>
     Public Class ProgramFixture
-        Inherits Root
+        Inherits TestRoot
         Implements IDisposable
 
-        Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ImportTests" & Guid.NewGuid().ToString("N"))
-
         Public Sub New()
-            MyBase.New(New String() {})
-            Directory.CreateDirectory(Folder)
-            Belsara.FixedDataObjects.FixedDatas.Load()
-            _appConfig = New AppConfig(Folder, False)
-            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-            _documents = New Documents(Me)
-            _commands = New CommandObjects.Commands(Me)
-            _winOsVersion = New WinOSVersion()
-            _dialogs = New DialogObjects.Dialogs(Me)
-            _mainWindow = New MainWindow(Me, "")
-            _mainWindow.Show()
+            MyBase.New(Path.Combine(Path.GetTempPath(), "ImportTests" & Guid.NewGuid().ToString("N")))
+            MainWindow.Show()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            _mainWindow.Dispose()
-            _documents.Dispose()
-            _appConfig.Dispose()
-            _temporaryFiles.Dispose()
-            Directory.Delete(Folder, True)
+            Close()
         End Sub
     End Class
 

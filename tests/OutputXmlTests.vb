@@ -10,34 +10,6 @@ Public Class OutputXmlTests
     Implements IDisposable
 
     ''' <summary>
-    ''' A Root built the way Root.Run builds it, up to the main window, without the message loop.
-    ''' </summary>
-    Private Class TestRoot
-        Inherits Root
-        Public Sub New(ByVal folder As String)
-            MyBase.New(New String() {})
-            Belsara.FixedDataObjects.FixedDatas.Load()
-            _appConfig = New AppConfig(folder, False)
-            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-            _documents = New Documents(Me)
-            _commands = New CommandObjects.Commands(Me)
-            _winOsVersion = New WinOSVersion()
-            _dialogs = New DialogObjects.Dialogs(Me)
-            _mainWindow = New MainWindow(Me, "")
-        End Sub
-        Public Sub Close()
-            If ActiveDocument IsNot Nothing Then
-                ActiveDocument.UnLockDocumentFile()
-                ActiveDocument.Close(False)
-            End If
-            _mainWindow.Dispose()
-            _documents.Dispose()
-            _appConfig.Dispose()
-            _temporaryFiles.Dispose()
-        End Sub
-    End Class
-
-    ''' <summary>
     ''' Message boxes and file dialogs are modal and would block a test: while a test runs, this answers each one that opens with the
     ''' next of the answers given, or Cancel, and keeps its text.
     ''' </summary>
@@ -78,14 +50,12 @@ Public Class OutputXmlTests
     Private ReadOnly _dialogs As New DialogAnswerer()
 
     Public Sub New()
-        Directory.CreateDirectory(_folder)
         _root = New TestRoot(_folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _dialogs.Dispose()
         _root.Close()
-        If Directory.Exists(_folder) Then Directory.Delete(_folder, True)
     End Sub
 
     ''' <summary>

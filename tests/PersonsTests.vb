@@ -12,49 +12,12 @@ Imports WELDATIA
 Public Class PersonsTests
     Implements IDisposable
 
-    ''' <summary>The program as Root.Run sets it up; showing the main window opens a new document.</summary>
-    Private Class ProgramRoot
-        Inherits Root
-        Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "PersonsTests" & Guid.NewGuid().ToString("N"))
-        Public Sub New()
-            MyBase.New(New String() {})
-            Directory.CreateDirectory(Folder)
-            Belsara.FixedDataObjects.FixedDatas.Load()
-            _appConfig = New AppConfig(Folder, False)
-            _appConfig.CommonFilePath = Folder
-            _temporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-            _documents = New Documents(Me)
-            _commands = New CommandObjects.Commands(Me)
-            _commonDatas = OpenCommonData(Me)
-            _winOsVersion = New WinOSVersion()
-            _dialogs = New DialogObjects.Dialogs(Me)
-            _mainWindow = New MainWindow(Me, "")
-            _mainWindow.Show()
-        End Sub
-        Public Sub Close()
-            _mainWindow.Dispose()
-            _documents.Dispose()
-            _temporaryFiles.Dispose()
-            Directory.Delete(Folder, True)
-        End Sub
-    End Class
-
-    ''' <summary>
-    ''' Opens the common-data file of the folder, as at the start; an empty one is written first when
-    ''' there is none yet.
-    ''' </summary>
-    Private Shared Function OpenCommonData(ByVal root As Root) As CommonDatas
-        Dim datas As New CommonDatas(root)
-        Dim path = System.IO.Path.Combine(root.AppConfig.CommonFilePath, CommonData.CommonFileName & CommonData.DefaultFileExtension)
-        If Not File.Exists(path) Then File.WriteAllText(path, "<UserMasterDocument DataID=""WELDATIA"" DataVersion=""0.90.0001""><Datas /></UserMasterDocument>")
-        datas.Open(path).Activate()
-        Return datas
-    End Function
-
-    Private ReadOnly _root As New ProgramRoot()
+    Private ReadOnly _root As New TestRoot(Path.Combine(Path.GetTempPath(), "PersonsTests" & Guid.NewGuid().ToString("N")), True)
     Private ReadOnly _page As WorkPageFormBase
 
     Public Sub New()
+        ' Showing the main window opens a new document, as at the start.
+        _root.MainWindow.Show()
         ' As the left menu does once the 申請物件概要 page lets it go.
         Dim workPage = _root.ActiveDocument.WorkPages(WorkPageKeys.申請者等の概要)
         workPage.Activate(True)
@@ -239,7 +202,7 @@ Public Class PersonsTests
         ' As the main window does when it closes.
         Assert.True(_root.CommonData.Save())
 
-        Dim reopened = OpenCommonData(_root).ActiveItem
+        Dim reopened = TestRoot.OpenCommonData(_root).ActiveItem
         Dim company = Assert.Single(reopened.RegisteredCompanies)
         Assert.Equal("会社名の値", company.Text)
         Assert.Equal(added.Key, company.Key)
