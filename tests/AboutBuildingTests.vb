@@ -40,36 +40,6 @@ Public Class AboutBuildingTests
         GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(C(Of Button)(_page, name), {EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs action while a timer answers every modal window that opens: a message box is closed
-    ''' with answer and its text kept; any other dialog is handed to onDialog.
-    ''' </summary>
-    Private Function Answering(ByVal action As Action, ByVal answer As DialogResult, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim messages As New List(Of String)
-        Dim handled As New HashSet(Of Form)
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If Not f.Modal OrElse Not f.Visible OrElse handled.Contains(f) Then Continue For
-                        If f.GetType().FullName.Contains("MessageBox") Then
-                            handled.Add(f)
-                            For Each field In f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-                                If field.FieldType Is GetType(String) AndAlso field.GetValue(f) IsNot Nothing Then messages.Add(CStr(field.GetValue(f)))
-                            Next
-                            f.DialogResult = answer
-                        ElseIf onDialog IsNot Nothing Then
-                            handled.Add(f)
-                            onDialog(f)
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            action()
-        End Using
-        Return messages
-    End Function
-
     <Fact>
     Public Sub StoreAndRefreshCarryTheValuesThroughTheDocument()
         C(Of TextBox)(_page, "_projectName").Text = "テスト邸"
@@ -116,12 +86,12 @@ Public Class AboutBuildingTests
 
         number.Text = "1234567"
         Dim result As Boolean = True
-        Dim messages = Answering(Sub() result = _page.CanNext(), DialogResult.OK)
+        Dim messages = DialogAnswerer.Answering(Sub() result = _page.CanNext(), DialogResult.OK)
         Assert.False(result)
         Assert.Equal({"評価書交付番号の入力が異常です。確認してください。"}, messages)
 
         number.Text = "12345678901"
-        messages = Answering(Sub() result = _page.CanNext(), DialogResult.OK)
+        messages = DialogAnswerer.Answering(Sub() result = _page.CanNext(), DialogResult.OK)
         Assert.True(result)
         Assert.Empty(messages)
     End Sub
@@ -136,7 +106,7 @@ Public Class AboutBuildingTests
         Try
             Dim pref = C(Of ComboBox)(_page, "_addressPref")
             pref.SelectedIndex = pref.FindStringExact("東京都")
-            Answering(Sub() Click("_regionButton"), DialogResult.OK,
+            DialogAnswerer.Answering(Sub() Click("_regionButton"), DialogResult.OK,
                       Sub(dialog)
                           C(Of TextBox)(dialog, "_searchMunicipalityTextBox").Text = "奥多摩"
                           C(Of Button)(dialog, "_searchNextButton").PerformClick()

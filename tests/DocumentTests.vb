@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports DocumentObjects
 Imports WELDATIA
@@ -13,38 +12,26 @@ Public Class DocumentTests
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "DocumentTests" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _root As TestRoot
     ''' <summary>
-    ''' Dialogs are modal: while a test runs, a save dialog gets _savePath typed in and its save button clicked, and a message box
-    ''' is closed with OK and its text kept.
+    ''' While a test runs, a message box is closed with OK and its text kept, and a save dialog gets
+    ''' _savePath typed in and its save button clicked.
     ''' </summary>
-    Private WithEvents _answerTimer As New Timer With {.Interval = 100}
-    Private ReadOnly _messages As New List(Of String)
+    Private ReadOnly _dialogs As DialogAnswerer
     Private _savePath As String = ""
 
     Public Sub New()
         _root = New TestRoot(_folder)
         _root.MainWindow.Show()
-        _answerTimer.Start()
+        _dialogs = New DialogAnswerer(DialogResult.OK, AddressOf TypeSavePath)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        _answerTimer.Dispose()
+        _dialogs.Dispose()
         _root.Close()
     End Sub
 
-    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs) Handles _answerTimer.Tick
-        For Each f As Form In Application.OpenForms
-            If Not (f.Modal AndAlso f.Visible) Then Continue For
-            Dim fileName = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Text.EndsWith(Document.DefaultFileExtension))
-            If fileName IsNot Nothing Then
-                fileName.Text = _savePath
-                f.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick()
-            Else
-                Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                _messages.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
-                f.DialogResult = DialogResult.OK
-            End If
-            Exit For
-        Next
+    Private Sub TypeSavePath(ByVal dialog As Form)
+        dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text.EndsWith(Document.DefaultFileExtension)).Text = _savePath
+        dialog.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick()
     End Sub
 
     <Fact>
@@ -82,7 +69,7 @@ Public Class DocumentTests
         Assert.True(opened.Saved)
         Assert.Contains("株式会社C", File.ReadAllText(filePath))
         Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
-        Assert.Empty(_messages)
+        Assert.Empty(_dialogs.Texts)
     End Sub
 
     <Fact>
@@ -97,14 +84,14 @@ Public Class DocumentTests
         Using other As New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.Read)
             _root.Documents.ActiveItem = _root.Documents.Open(filePath)
             Assert.True(_root.ActiveDocument.IsReadOnly)
-            Assert.Equal({"物件ファイルは既に他プロセスで開かれているため、" & vbCrLf & "読み取り専用で開きます。"}, _messages)
-            _messages.Clear()
+            Assert.Equal({"物件ファイルは既に他プロセスで開かれているため、" & vbCrLf & "読み取り専用で開きます。"}, _dialogs.Texts)
+            _dialogs.Texts.Clear()
             _root.Commands.Save.Click()
-            Assert.Equal({"'" & filePath & "' は読み取り専用ですので、保存できません。" & Environment.NewLine & "「名前を付けて保存」で新しいファイル名で保存してください。"}, _messages)
+            Assert.Equal({"'" & filePath & "' は読み取り専用ですので、保存できません。" & Environment.NewLine & "「名前を付けて保存」で新しいファイル名で保存してください。"}, _dialogs.Texts)
         End Using
 
         ' Save As writes another file, which is then the document's own: Save writes to it.
-        _messages.Clear()
+        _dialogs.Texts.Clear()
         _savePath = Path.Combine(_folder, "物件D.weldatia")
         _root.Commands.SaveAs.Click()
         Assert.Equal(_savePath, _root.ActiveDocument.FilePath)
@@ -112,7 +99,7 @@ Public Class DocumentTests
         Assert.Equal(_savePath, _root.Documents.FileAccessHistrys(0))
         _root.ActiveDocument.Properties.SubjectName = "物件D"
         _root.Commands.Save.Click()
-        Assert.Empty(_messages)
+        Assert.Empty(_dialogs.Texts)
         Assert.Contains("SubjectName=""物件D""", File.ReadAllText(_savePath))
         Assert.Contains("SubjectName=""物件C""", File.ReadAllText(filePath))
     End Sub
@@ -122,9 +109,9 @@ Public Class DocumentTests
         For Each version In {"2.00.0000", "0.90.0000"}
             Dim filePath = Path.Combine(_folder, "v" & version & ".weldatia")
             File.WriteAllText(filePath, "<Document DataID=""WELDATIA"" DataVersion=""" & version & """><Datas><Properties SubjectName=""X"" /></Datas></Document>")
-            _messages.Clear()
+            _dialogs.Texts.Clear()
             Assert.Null(_root.Documents.Open(filePath))
-            Assert.Equal({"ファイルバージョン" & version & "のファイルはサポートされていないため、" & vbCr & "このプログラムからは開けません。"}, _messages)
+            Assert.Equal({"ファイルバージョン" & version & "のファイルはサポートされていないため、" & vbCr & "このプログラムからは開けません。"}, _dialogs.Texts)
         Next
         Assert.Empty(_root.Documents.FileAccessHistrys)
     End Sub
@@ -145,7 +132,7 @@ Public Class DocumentTests
         Assert.Equal("6地域", doc.Overview.GetValue(DocumentOverviewKeys.温熱環境地域区分))
         Assert.Equal("2025/04", doc.TemplateDesign.GetValue(DocumentDesignKeys.第三面_新築竣工時期))
         Assert.Empty(_root.Documents.FileAccessHistrys)
-        Assert.Empty(_messages)
+        Assert.Empty(_dialogs.Texts)
     End Sub
 
 End Class

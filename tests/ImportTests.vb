@@ -180,21 +180,8 @@ Public Class ImportTests
         Dim xml = "<省エネ><基本情報><物件名>別物件</物件名><申請書種別>2</申請書種別></基本情報>" &
             "<計画書><第三面><地名地番/><敷地面積/><建築面積/><延べ面積>10</延べ面積></第三面></計画書></省エネ>"
 
-        ' canImport tells why in a message box; the timer closes it as a user would.
-        Dim shown As New List(Of String)
-        Using closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each form As Form In Application.OpenForms
-                                            If form.Modal Then
-                                                shown.Add(form.Text)
-                                                form.Close()
-                                                Exit For
-                                            End If
-                                        Next
-                                    End Sub
-            closer.Start()
-            Assert.False(Import(_root.Commands.ERIENE, "e.eriene", xml))
-        End Using
+        ' canImport tells why in a message box; it is closed as a user would.
+        Dim shown = DialogAnswerer.Answering(Sub() Assert.False(Import(_root.Commands.ERIENE, "e.eriene", xml)), DialogResult.OK)
 
         Assert.Equal(1, shown.Count)
         Assert.Equal("そのまま", Doc.Properties.SubjectName)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports DocumentObjects
 Imports WELDATIA
@@ -9,45 +8,9 @@ Imports WELDATIA
 Public Class OutputXmlTests
     Implements IDisposable
 
-    ''' <summary>
-    ''' Message boxes and file dialogs are modal and would block a test: while a test runs, this answers each one that opens with the
-    ''' next of the answers given, or Cancel, and keeps its text.
-    ''' </summary>
-    Private NotInheritable Class DialogAnswerer
-        Implements IDisposable
-        Private ReadOnly _answers As New Queue(Of DialogResult)
-        Private WithEvents _timer As New Timer With {.Interval = 100}
-        Public ReadOnly Texts As New List(Of String)
-
-        Public Sub New()
-            _timer.Start()
-        End Sub
-
-        Public Sub Expect(ByVal ParamArray answers As DialogResult())
-            Texts.Clear()
-            _answers.Clear()
-            Array.ForEach(answers, AddressOf _answers.Enqueue)
-        End Sub
-
-        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
-            For Each f As Form In Application.OpenForms
-                If f.Modal AndAlso f.Visible Then
-                    Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Texts.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
-                    f.DialogResult = If(_answers.Count > 0, _answers.Dequeue(), DialogResult.Cancel)
-                    Exit For
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            _timer.Dispose()
-        End Sub
-    End Class
-
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "OutputXmlTests" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _root As TestRoot
-    Private ReadOnly _dialogs As New DialogAnswerer()
+    Private ReadOnly _dialogs As New DialogAnswerer(DialogResult.Cancel)
 
     Public Sub New()
         _root = New TestRoot(_folder)

@@ -48,27 +48,17 @@ Public Class PersonsTests
     ''' their texts returned.
     ''' </summary>
     Private Shared Function WithDialog(ByVal action As Action, ByVal onDialog As Action(Of Form)) As List(Of String)
-        Dim messages As New List(Of String)
-        Dim handled As New HashSet(Of Form)
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If Not f.Visible OrElse Not f.Modal OrElse handled.Contains(f) Then Continue For
-                        handled.Add(f)
-                        If TypeOf f Is DialogObjects.PersonDialog Then
-                            onDialog(f)
-                        Else
-                            messages.AddRange(f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly).
-                                              Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))).Where(Function(x) Not String.IsNullOrEmpty(x)))
-                            f.DialogResult = DialogResult.OK
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            action()
-        End Using
-        Assert.Contains(handled, Function(f) TypeOf f Is DialogObjects.PersonDialog)
+        Dim shown = False
+        Dim messages = DialogAnswerer.Answering(action, DialogResult.OK,
+                                                Sub(dialog)
+                                                    If TypeOf dialog Is DialogObjects.PersonDialog Then
+                                                        shown = True
+                                                        onDialog(dialog)
+                                                    Else
+                                                        dialog.DialogResult = DialogResult.OK
+                                                    End If
+                                                End Sub)
+        Assert.True(shown)
         Return messages
     End Function
 
