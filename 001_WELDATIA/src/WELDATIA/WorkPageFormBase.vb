@@ -14,9 +14,7 @@ Public Class WorkPageFormBase
     End Sub
 
     Public Sub New(ByVal root As Root, ByVal workpageKeyValue As WorkPageKeys)
-        _root = root
-        _document = root.ActiveDocument
-        DisplayItemKey = workpageKeyValue
+        Attach(root, root.ActiveDocument, workpageKeyValue)
     End Sub
 
     Public Property DisplayItemKey As WorkPageKeys = WorkPageKeys.None

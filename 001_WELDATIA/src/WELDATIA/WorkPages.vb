@@ -11,7 +11,6 @@ Public Class WorkPages
 
     Protected _document As DocumentObjects.Document = Nothing
     Protected _pane As Panel = Nothing
-    Protected _activeItem As WorkPage = Nothing
 
     Public Sub New(ByVal document As DocumentObjects.Document, ByVal pane As Panel)
         MyBase.New()
@@ -25,7 +24,7 @@ Public Class WorkPages
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If Not _disposed Then
-            _activeItem = Nothing
+            ActiveItem = Nothing
             _document = Nothing
             _pane = Nothing
         End If
@@ -53,18 +52,11 @@ Public Class WorkPages
     End Property
 
     Public Overrides Function Remove(ByVal item As WorkPage) As Boolean
-        If item Is _activeItem Then _activeItem = Nothing
+        If item Is ActiveItem Then ActiveItem = Nothing
         Return MyBase.Remove(item)
     End Function
 
     Public Property ActiveItem As WorkPage
-        Get
-            Return _activeItem
-        End Get
-        Set(ByVal value As WorkPage)
-            _activeItem = value
-        End Set
-    End Property
 
     Public Property SelectedWorkPageKey As WorkPageKeys = WorkPageKeys.None
 
