@@ -95,4 +95,31 @@ Public Class StartTests
         Assert.Equal(New WorkPageKeys() {WorkPageKeys.申請者等の概要, WorkPageKeys.申請物件概要, WorkPageKeys.申請ファイル作成, WorkPageKeys.変更設計の開始}, keys.ToArray())
     End Sub
 
+    ''' <summary>
+    ''' Under Mono the template form pages can't be built: clicking one shows the error once and
+    ''' leaves an empty page, and the other pages stay usable.
+    ''' </summary>
+    <Fact>
+    Public Sub PagesThatNeedWpfShowTheErrorAndTheOthersStayUsable()
+        Dim root As New TestRoot(Path.Combine(Path.GetTempPath(), "weldatia-start-" & Guid.NewGuid().ToString("N")))
+        Try
+            root.MainWindow.Show()
+            root.ActiveDocument.WorkPages(WorkPageKeys.申請者等の概要).Activate(False)
+            For Each key In {WorkPageKeys.BELS_申請書, WorkPageKeys.BELS_設計内容説明書, WorkPageKeys.BELS_掲載承諾書}
+                Dim messages = DialogAnswerer.Answering(Sub() root.Commands.GetWorkPageCommandFromWorkPageKey(key).Click(), DialogResult.OK)
+                Assert.Equal(1, messages.Count)
+                Assert.Equal(key, root.ActiveWorkPage.Key)
+                Assert.True(root.ActiveWorkPage.WorkPageForm.Visible)
+                Assert.Equal(GetType(WorkPageFormBase), root.ActiveWorkPage.WorkPageForm.GetType())
+            Next
+            For Each key In {WorkPageKeys.申請者等の概要, WorkPageKeys.申請ファイル作成}
+                ' 申請ファイル作成 lists what the document still lacks.
+                DialogAnswerer.Answering(Sub() root.Commands.GetWorkPageCommandFromWorkPageKey(key).Click(), DialogResult.OK)
+                Assert.Equal(key, root.ActiveWorkPage.Key)
+            Next
+        Finally
+            root.Close()
+        End Try
+    End Sub
+
 End Class

@@ -13,23 +13,30 @@ Public Class WorkPage
     Public Sub New(ByVal ownerCollection As WorkPages, ByVal key As WorkPageKeys)
         MyBase.New(ownerCollection, key)
         Dim root = ownerCollection.Document.Root
-        Select Case key
-            Case WorkPageKeys.申請物件概要
-                _workPageForm = New AboutBuildingWorkPage(root, key)
-            Case WorkPageKeys.申請者等の概要
-                _workPageForm = New AboutPersonsWorkPage()
-            Case WorkPageKeys.BELS_申請書, WorkPageKeys.BELS_設計内容説明書, WorkPageKeys.BELS_掲載承諾書, _
-                 WorkPageKeys.BELS_ゼロエネ相当計算書, WorkPageKeys.BELS_ZEB計算書
-                _workPageForm = New DesignContentWorkPage(root, key)
-            Case WorkPageKeys.PDF出力
-                _workPageForm = New OutputPDFWorkPage(root, key)
-            Case WorkPageKeys.申請ファイル作成
-                _workPageForm = New OutputXMLWorkPage(root, key)
-            Case WorkPageKeys.変更設計の開始
-                _workPageForm = New StartModifyWorkPage(root, key)
-            Case Else
-                _workPageForm = New WorkPageFormBase(root, key)
-        End Select
+        Try
+            Select Case key
+                Case WorkPageKeys.申請物件概要
+                    _workPageForm = New AboutBuildingWorkPage(root, key)
+                Case WorkPageKeys.申請者等の概要
+                    _workPageForm = New AboutPersonsWorkPage()
+                Case WorkPageKeys.BELS_申請書, WorkPageKeys.BELS_設計内容説明書, WorkPageKeys.BELS_掲載承諾書, _
+                     WorkPageKeys.BELS_ゼロエネ相当計算書, WorkPageKeys.BELS_ZEB計算書
+                    _workPageForm = New DesignContentWorkPage(root, key)
+                Case WorkPageKeys.PDF出力
+                    _workPageForm = New OutputPDFWorkPage(root, key)
+                Case WorkPageKeys.申請ファイル作成
+                    _workPageForm = New OutputXMLWorkPage(root, key)
+                Case WorkPageKeys.変更設計の開始
+                    _workPageForm = New StartModifyWorkPage(root, key)
+                Case Else
+                    _workPageForm = New WorkPageFormBase(root, key)
+            End Select
+        Catch ex As Exception When TypeOf ex Is TypeLoadException OrElse TypeOf ex Is TypeInitializationException
+            ' A page built on WPF can't be built or loaded where WPF is missing (Mono); it stays
+            ' empty, and the other pages remain usable.
+            MessageBox.Show(ex.GetBaseException().Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            _workPageForm = New WorkPageFormBase(root, key)
+        End Try
         _workPageForm.Attach(root, ownerCollection.Document, key)
         WorkPageFormBase.InitializeControlDesignSettings(_workPageForm)
         _workPageForm.Visible = False
@@ -67,10 +74,9 @@ Public Class WorkPage
         pages.SelectedWorkPageKey = Key
         Try
             _workPageForm.RefreshPage()
-        Catch ex As TypeLoadException
-            ' A page built on WPF can't be loaded where WPF is missing (Mono); it stays empty, and
-            ' the other pages remain usable.
-            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Catch ex As Exception When TypeOf ex Is TypeLoadException OrElse TypeOf ex Is TypeInitializationException
+            ' As in the constructor: a page built on WPF stays empty where WPF is missing.
+            MessageBox.Show(ex.GetBaseException().Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
         _workPageForm.Visible = True
         _workPageForm.BringToFront()
