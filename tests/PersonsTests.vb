@@ -95,6 +95,28 @@ Public Class PersonsTests
     End Sub
 
     <Fact>
+    Public Sub PrefectureAndQualificationListsOfferTheFixedDataAndKeepThePick()
+        Dim pref = Find(Of ComboBox)(_page, "cmbAdd_A1_1")
+        Dim shikaku = Find(Of ComboBox)(_page, "cmbShikaku_B1")
+        ' The empty entry, then the 47 prefectures.
+        Assert.Equal(48, pref.Items.Count)
+        Assert.Equal(48, Find(Of ComboBox)(_page, "cmbKenAdd_5_1").Items.Count)
+        Assert.Equal({"", "一級", "二級", "木造"}, shikaku.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
+        Assert.Equal(4, Find(Of ComboBox)(_page, "cmbSekShikaku_3").Items.Count)
+        Assert.Empty(Find(Of ComboBox)(_page, "cmbSekShikakuTouroku_3").Items)
+        pref.SelectedIndex = 13
+        shikaku.SelectedIndex = 2
+        Assert.Contains("東京都知事", Find(Of ComboBox)(_page, "cmbShikakuTouroku_B1").Items.Cast(Of Object).Select(Function(i) CStr(i)))
+        _page.StorePage()
+        Assert.Equal("東京都", Summary.GetValue(DocumentApplicationSummaryKeys.設計_申請者_都道府県))
+        Assert.Equal("二級", Summary.GetValue(DocumentApplicationSummaryKeys.設計_設計者_建築士資格))
+        pref.SelectedIndex = 0
+        _root.ActiveWorkPage.Activate(True)
+        Assert.Equal("東京都", pref.Text)
+        Assert.Equal(13, pref.SelectedIndex)
+    End Sub
+
+    <Fact>
     Public Sub ARegisteredApplicantIsReferencedBackIntoAnotherEntry()
         Find(Of TextBox)(_page, "txtShinComp_K_1").Text = "ﾄｳﾛｸｹﾝｾﾂ"
         Find(Of TextBox)(_page, "txtShinComp_1").Text = "登録建設"

@@ -8,6 +8,25 @@ Partial Public Class AboutPersonsWorkPage
         InitializeComponent()
         ' RefreshPage shows or hides the person tabs through this.
         _tabPageManager = New TabPageManager(_personTabs)
+        LoadFixedDataItems(Me)
+    End Sub
+
+    ''' <summary>
+    ''' 都道府県 (cmb…Add_…_1) と建築士資格 (cmb…Shikaku_…) のコンボボックスに固定データの選択肢を入れる。
+    ''' </summary>
+    Private Sub LoadFixedDataItems(ByVal parent As Control)
+        For Each child As Control In parent.Controls
+            If child.Name Like "cmb*Add_*_1" Then
+                For Each item In Belsara.FixedDataObjects.FixedDatas.PrefectureTypes
+                    CType(child, ComboBox).Items.Add(item)
+                Next
+            ElseIf child.Name Like "cmb*Shikaku_*" Then
+                For Each item In Belsara.FixedDataObjects.FixedDatas.ArchitectQualificationTypes
+                    CType(child, ComboBox).Items.Add(item)
+                Next
+            End If
+            LoadFixedDataItems(child)
+        Next
     End Sub
 #End Region
 
