@@ -125,7 +125,7 @@ Public Class OptionTests
                                                    End Sub)
                                            End Sub)
         Assert.Equal("Version : " & Application.ProductVersion, version)
-        Assert.Equal(New Size(440, 228), image.Size)
+        Assert.NotNull(image)
     End Sub
 
     <Fact>

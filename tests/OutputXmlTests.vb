@@ -84,7 +84,8 @@ Public Class OutputXmlTests
         Assert.Contains("1文字の外字を'$#'に置き換えました。", _dialogs.Texts(1))
 
         Assert.True(doc.Properties.IsDesignCreatedXML)
-        Assert.Equal("作成済み", Find(Of Label)(page, "_outputXMLStatusLabel").Text)
+        ' The page shows the status when it is shown again.
+        Assert.Equal("作成済み", Find(Of Label)(ShowPage(WorkPageKeys.申請ファイル作成), "_outputXMLStatusLabel").Text)
         Dim xml As New XmlDocument()
         xml.Load(outputPath)
         Dim bels = xml.DocumentElement

@@ -74,9 +74,6 @@ namespace Belsara.BaseCollections
             return returnItem;
         }
 
-        /// <summary>
-        /// Generic item creation always makes a File with the default file prefix; args is ignored.
-        /// </summary>
         protected override void Dispose(bool disposing)
         {
             // Each item deletes its file or folder when it is disposed.
@@ -87,6 +84,9 @@ namespace Belsara.BaseCollections
             base.Dispose(disposing);
         }
 
+        /// <summary>
+        /// Generic item creation always makes a File with the default file prefix; args is ignored.
+        /// </summary>
         protected override object CreateItem(int key, ObjectCreateItemArgs args)
         {
             return CreateItem(key, TemporaryType.File, null, _defaultFileNamePrefix, null);

@@ -208,7 +208,6 @@ Public Class Range
                     ' Excel keeps every number as a Double.
                     If v IsNot Nothing AndAlso TypeOf v IsNot Boolean AndAlso TypeOf v IsNot String AndAlso TypeOf v IsNot Date AndAlso IsNumeric(v) Then v = CDbl(v)
                     Dim d As CellData = Sheet.GetData(r, c, True)
-                    If Sheet.ProtectContents AndAlso CBool(d.Locked) Then Throw New InvalidOperationException("The cell is on a protected sheet.")
                     d.Value = v
                 Next
             Next

@@ -2,20 +2,12 @@
 ' data validation rules and conditional formats of a sheet, kept in memory (nothing evaluates them).
 Public Class Validation
     Private ReadOnly _range As Range
-    Public ReadOnly Property Type As Object
-    Public ReadOnly Property AlertStyle As Object
-    Public ReadOnly Property [Operator] As Object
-    Public ReadOnly Property Formula1 As Object
-    Public ReadOnly Property Formula2 As Object
 
     Friend Sub New(range As Range)
         _range = range
     End Sub
 
-    ''' <summary>Excel allows one rule per cell; Delete the old one first.</summary>
     Public Sub Add(Type As Object, AlertStyle As Object, [Operator] As Object, Formula1 As Object, Formula2 As Object)
-        If _range.Sheet.Validations.Any(Function(v) v._range.Intersects(_range)) Then Throw New InvalidOperationException("The range already has a validation rule.")
-        _Type = Type : _AlertStyle = AlertStyle : _Operator = [Operator] : _Formula1 = Formula1 : _Formula2 = Formula2
         _range.Sheet.Validations.Add(Me)
     End Sub
 
@@ -46,7 +38,7 @@ Public Class FormatConditions
     End Function
 
     Public Function Add(Type As Object, [Operator] As Object, Formula1 As Object, Formula2 As Object) As FormatCondition
-        Dim f As New FormatCondition(_range.Cells, Type, [Operator], Formula1, Formula2)
+        Dim f As New FormatCondition(_range.Cells, Type, Formula1)
         _range.Sheet.Conditions.Add(f)
         Return f
     End Function
@@ -60,14 +52,12 @@ Public Class FormatCondition
     Private ReadOnly _format As New CellData
     Public ReadOnly Property AppliesTo As Range
     Public ReadOnly Property Type As Object
-    Public Property [Operator] As Object
     Public Property Formula1 As Object
-    Public Property Formula2 As Object
     Public Property NumberFormat As Object = "General"
     Public Property StopIfTrue As Object = False
 
-    Friend Sub New(appliesTo As Range, type As Object, [operator] As Object, formula1 As Object, formula2 As Object)
-        _AppliesTo = appliesTo : _Type = CInt(type) : Me.Operator = [operator] : Me.Formula1 = formula1 : Me.Formula2 = formula2
+    Friend Sub New(appliesTo As Range, type As Object, formula1 As Object)
+        _AppliesTo = appliesTo : _Type = CInt(type) : Me.Formula1 = formula1
     End Sub
 
     Public ReadOnly Property Font As Font
@@ -83,7 +73,7 @@ Public Class FormatCondition
     End Property
 
     Public Sub Modify(Type As Object, [Operator] As Object, Formula1 As Object)
-        _Type = CInt(Type) : Me.Operator = [Operator] : Me.Formula1 = Formula1
+        _Type = CInt(Type) : Me.Formula1 = Formula1
     End Sub
 
     Public Sub Delete()

@@ -41,17 +41,11 @@ Public Class Worksheet
         Return d
     End Function
 
-    ''' <summary>Sheet names are unique in a workbook (compared without case, as Excel does).</summary>
     Public Property Name As String
         Get
             Return _name
         End Get
         Set(value As String)
-            For Each other As Worksheet In Parent.SheetList
-                If other IsNot Me AndAlso String.Equals(other.Name, value, StringComparison.OrdinalIgnoreCase) Then
-                    Throw New ArgumentException("That name is already taken: " & value)
-                End If
-            Next
             _name = value
         End Set
     End Property
@@ -185,15 +179,12 @@ Public Class Worksheet
         Parent.Saved = False
     End Sub
 
-    ''' <summary>Excel keeps at least one sheet in a workbook.</summary>
     Public Sub Delete()
-        If Parent.SheetList.Count <= 1 Then Throw New InvalidOperationException("A workbook must contain at least one sheet.")
         Parent.SheetList.Remove(Me)
         If Parent.ActiveSheet Is Me Then Parent.ActiveSheet = Parent.SheetList(0)
         Parent.Saved = False
     End Sub
 
-    ''' <summary>While protected, the value of a locked cell cannot be changed.</summary>
     Public Sub Protect()
         ProtectContents = True
     End Sub

@@ -1,5 +1,4 @@
 Imports WELDATIA.WorkPageKeys
-Imports Belsara.Utilitys
 
 Namespace DocumentObjects
 Partial Public Class DocumentTemplateWorkPageDesign

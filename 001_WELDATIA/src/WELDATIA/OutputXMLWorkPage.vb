@@ -162,7 +162,6 @@ Public Class OutputXMLWorkPage
             If outputXml.OutputXmlFile(outputFilePath) = True Then
                 '出力成功
                 _root.ActiveDocument.Properties.IsDesignCreatedXML = True
-                RefreshOutputXMLStatus()
                 'フォルダを開く場合
                 If _openOutputFolderCheckBox.Checked = True Then
                     System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(outputFilePath))
