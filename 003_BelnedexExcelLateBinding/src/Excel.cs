@@ -217,16 +217,15 @@ namespace Belnedex.ExcelLateBinding
         {
             get
             {
-                // Unboxing needs a boxed bool; a numeric mode value from the application would
-                // throw.
-                return (bool)
+                // Convert.ToBoolean accepts either a bool or a numeric mode value.
+                return Convert.ToBoolean(
                     _excelObject.GetType().InvokeMember(
                     "CutCopyMode",
                     BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null
-                    );
+                    ));
             }//get
             set
             {
