@@ -13,8 +13,8 @@ namespace Belnedex.ExcelLateBinding
 		protected bool _disposed = false;
 		protected object _excelObject = null;
 		/// <summary>
-		/// Cached because the getter returns this field instead of reading the COM object; it only
-		/// reflects values set through this wrapper and starts as false.
+		/// Records the last value set through this wrapper; the getter reads the COM object
+		/// instead. It starts as false.
 		/// </summary>
 		protected bool _blackAndWhite = false;
 
@@ -396,13 +396,14 @@ namespace Belnedex.ExcelLateBinding
 		}
 
 		/// <summary>
-		/// Write-through setter that also records the value locally for the getter.
+		/// Write-through setter that also records the value locally.
 		/// </summary>
 		public bool BlackAndWhite
 		{
 			get
 			{
-				return _blackAndWhite;
+				return Convert.ToBoolean(_excelObject.GetType().InvokeMember("BlackAndWhite", 
+					BindingFlags.GetProperty,null,_excelObject, null));
 			}
 
 			set
