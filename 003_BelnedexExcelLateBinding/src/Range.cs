@@ -377,6 +377,20 @@ namespace Belnedex.ExcelLateBinding
                 object name = _excelObject.GetType().InvokeMember("Name",
                         System.Reflection.BindingFlags.GetProperty, null, _excelObject, null);
 
+                if (name != null && System.Runtime.InteropServices.Marshal.IsComObject(name))
+                {
+                    object nameObj = name;
+                    try
+                    {
+                        name = nameObj.GetType().InvokeMember("Name",
+                                System.Reflection.BindingFlags.GetProperty, null, nameObj, null);
+                    }
+                    finally
+                    {
+                        System.Runtime.InteropServices.Marshal.ReleaseComObject(nameObj);
+                    }
+                }
+
                 // A null result becomes an empty string.
                 return Convert.ToString(name);
             }
