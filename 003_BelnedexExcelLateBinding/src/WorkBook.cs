@@ -145,16 +145,12 @@ namespace Belnedex.ExcelLateBinding
                     object[] parameters = new object[]{ type, fileName, quality, includeDocProperties, 
                                                         Type.Missing, Type.Missing, Type.Missing, openAfterPublish };
 
-			try
-			{
-                    // Any export failure is swallowed, so a caller cannot tell whether the file
-                    // was written.
+                    // Any export failure is passed on to the caller, so it can tell whether the
+                    // file was written.
                     _excelObject.GetType().InvokeMember("ExportAsFixedFormat",
                         BindingFlags.InvokeMethod,
                     			null, _excelObject,
                     			parameters);
-			} 
-			catch {}
                 }
 
 		#endregion
