@@ -318,8 +318,8 @@ namespace Belnedex.ExcelLateBinding
         /// <returns></returns>
         public Range Columns(int columnIndex)
         {
-            object[] Parameters = new Object[2];
-            Parameters[1] = columnIndex;
+            object[] Parameters = new Object[1];
+            Parameters[0] = columnIndex;
 
             object columns = _excelObject.GetType().InvokeMember("Columns",
                 System.Reflection.BindingFlags.GetProperty, null, _excelObject, Parameters);

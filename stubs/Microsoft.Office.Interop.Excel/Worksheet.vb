@@ -90,12 +90,6 @@ Public Class Worksheet
         End Get
     End Property
 
-    Public ReadOnly Property Columns(RowIndex As Object, ColumnIndex As Object) As Excel.Range
-        Get
-            Return Me.Columns(If(ColumnIndex, RowIndex))
-        End Get
-    End Property
-
     ''' <summary>An address such as "B2", "A1:C3", "3:10" or "A:C", or a defined name.</summary>
     Public ReadOnly Property Range(Cell1 As Object) As Excel.Range
         Get
