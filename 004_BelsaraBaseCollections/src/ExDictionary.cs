@@ -126,8 +126,12 @@ namespace Belsara.BaseCollections
             }
             set
             {
-                // Setting an absent key adds it to the dictionary but not to the key list, so
-                // KeyAt, ValueAt and Remove(int) will not see it, while Count will.
+                // Setting an absent key appends it to the key list as well, so KeyAt, ValueAt and
+                // Remove(int) see it just as Count does.
+                if (!_keyItems.ContainsKey(key))
+                {
+                    _items.Add(key);
+                }
                 _keyItems[key] = value;
             }
         }
