@@ -199,7 +199,7 @@ namespace Belsara.BaseCollections
 
 			foreach ( TItem targetItem in this ) {
 				if ( targetItem.Equals( item ) ) {
-					result = item;
+					result = targetItem;
 					break;
 				}
 			}
@@ -257,6 +257,10 @@ namespace Belsara.BaseCollections
 			if ( afterItem != null ) {
 				index = IndexOf( afterItem );
 			}
+			int currentIndex = IndexOf( item );
+			if ( ( currentIndex >= 0 ) && ( currentIndex < index ) ) {
+				index--;
+			}
 			this.SetIndex( item, index );
 		}
 		public virtual void MovePositionAfter( TItem item, TKey beforeKey ) {
@@ -272,6 +276,10 @@ namespace Belsara.BaseCollections
 			int index = 0;
 			if ( beforeItem != null ) {
 				index = IndexOf( beforeItem ) + 1;
+			}
+			int currentIndex = IndexOf( item );
+			if ( ( currentIndex >= 0 ) && ( currentIndex < index ) ) {
+				index--;
 			}
 			this.SetIndex( item, index );
 		}
