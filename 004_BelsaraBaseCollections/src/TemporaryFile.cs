@@ -147,6 +147,9 @@ namespace Belsara.BaseCollections
 
 				tryCount++;
 			} while ( ( folderInfo == null ) && ( tryCount <= CreateTryCount ) );
+			if ( folderInfo == null ) {
+				fullPath = "";
+			}
 
 			return ( fullPath );
 		}
