@@ -72,6 +72,19 @@ Public Class XmlToolsTests
 
 End Class
 
+''' <summary>005 ConvertValue: the one-way rounding that the design page's energy figures rest on.</summary>
+Public Class ConvertValueTests
+
+    <Fact>
+    Public Sub RoundingKeepsAValueThatAlreadyHasTheDigits()
+        Assert.Equal(0.07, ConvertValue.RoundUp(0.07, 2))
+        Assert.Equal(0.08, ConvertValue.RoundUp(0.071, 2))
+        Assert.Equal(0.29, ConvertValue.RoundDown(0.29, 2))
+        Assert.Equal(0.28, ConvertValue.RoundDown(0.289, 2))
+    End Sub
+
+End Class
+
 ''' <summary>004: keyed collections saved as Item/Key/Text/Note (the common-data form), and temporary files.</summary>
 Public Class BaseCollectionsTests
 

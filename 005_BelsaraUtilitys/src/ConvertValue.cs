@@ -330,26 +330,25 @@ namespace Belsara.Utilitys {
             int diff = max - min;
 
             if (diff != 0) {
-                if (max + min <= 1) {
-                    s = diff / (max + min);
+                if (max + min <= 255) {
+                    s = diff * 255 / (max + min);
                 } else {
-                    s = diff / (2 - (max + min));
+                    s = diff * 255 / (510 - (max + min));
                 }
 
                 if (max == r) {
-                    h = (g - b) / diff;
+                    h = (g - b) * 60 / diff;
                 } else if (max == g) {
-                    h = 2 + (b - r) / diff;
+                    h = 120 + (b - r) * 60 / diff;
                 } else if (max == b) {
-                    h = 4 + (r - g) / diff;
+                    h = 240 + (r - g) * 60 / diff;
                 }
 
-                h = h * 60;
                 if (h < 0) {
                     h = h + 360;
                 }
 
-                h = (h * 360) / 256;
+                h = (h * 256) / 360;
             }
             h = h & 0xFF;
             s = s & 0xFF;
@@ -402,8 +401,9 @@ namespace Belsara.Utilitys {
         public static double RoundUp(double d, int digits) {
 
             double dg = Math.Pow(10, digits);
+            double c = Math.Ceiling(d * dg);
 
-            return Math.Ceiling(d * dg) / dg;
+            return (c - 1) / dg == d ? (c - 1) / dg : c / dg;
         }
 
         /// <summary>
@@ -429,8 +429,9 @@ namespace Belsara.Utilitys {
         public static double RoundDown(double d, int digits) {
 
             double dg = Math.Pow(10, digits);
+            double f = Math.Floor(d * dg);
 
-            return Math.Floor(d * dg) / dg;
+            return (f + 1) / dg == d ? (f + 1) / dg : f / dg;
         }
     }
 }
