@@ -58,7 +58,8 @@ namespace Belsara.Utilitys {
                 image = System.Drawing.Image.FromStream(mS);
             } catch { }
 
-            if (mS != null) {
+            // 画像はストリームを必要とするため、ロードに失敗した場合のみ閉じる
+            if (mS != null && image == null) {
                 mS.Close();
                 mS.Dispose();
             }
