@@ -51,7 +51,8 @@ namespace Belsara.Utilitys {
         public static Form SetForegroundApplication() {
             Form ret = null;
 
-            foreach (Form form in Application.OpenForms) {
+            for (int i = Application.OpenForms.Count - 1; i >= 0; i--) {
+                Form form = Application.OpenForms[i];
                 if (form.CanFocus) {
                     form.Activate();
                     ret = form;
