@@ -14,10 +14,10 @@ namespace Belsara.Utilitys
         /// </summary>
         public static int GetSubstringCount(string text, string find)
         {
-            // An empty find string throws from IndexOf; a null text or find throws.
+            // An empty find string counts 0; a null text or find throws.
             int count = 0;
             int pickStart = 0;
-            while (pickStart < text.Length)
+            while (pickStart < text.Length && find.Length > 0)
             {
                 int index = text.IndexOf(find, pickStart);
                 if (index >= 0)
