@@ -300,12 +300,11 @@ namespace Belsara.Utilitys
 			bool value = true;
 			try {
 				// The folder is created only on request. Path.GetDirectoryName returns an empty
-				// string for a bare file name, and Directory.Exists is false for that, so
-				// CreateDirectory throws. The exception is caught below and reported like a failed
-				// save.
+				// string for a bare file name, and no folder is created in that case, so the file
+				// is saved in the current folder.
 				if (createFolder) {
 					string dir = Path.GetDirectoryName(filePath);
-					if (!Directory.Exists(dir)) {
+					if (!string.IsNullOrEmpty(dir) && !Directory.Exists(dir)) {
 						Directory.CreateDirectory(dir);
 					}
 				}
