@@ -247,12 +247,11 @@ namespace Belnedex.ExcelLateBinding
 
         public void Modify(
             FormatCondition.XlFormatConditionType type,
-            object formura1 = null
+            object formula1 = null
             )
         {
-            // The operator argument is always 3, the value of xlEqual in the operator enum above;
-            // a null formula is still passed positionally.
-            object[] paramArray = new object[] { type, 3, formura1 };
+            // The operator argument is always xlEqual; a null formula is still passed positionally.
+            object[] paramArray = new object[] { type, (int)XlFormatConditionOperator.xlEqual, formula1 };
             _excelObject.GetType().InvokeMember(
                     "Modify",
                     BindingFlags.InvokeMethod,
