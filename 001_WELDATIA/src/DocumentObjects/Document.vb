@@ -595,7 +595,7 @@ Namespace DocumentObjects
         ''' </summary>
         Public Function GetModifyFileName(ByVal operationMode As MainWindow.OperationModeKeys, ByVal number As Integer) As String
             Dim modifyFilePath As String = ""
-            ' Returns "" unless the path is longer than ".weldatia" (8 characters). With subject
+            ' Returns "" unless the path is longer than ".weldatia" (9 characters). With subject
             ' "A", number 2 and BELS申請 mode the result is "<folder>\A_変更BELS_2.weldatia". Other
             ' modes return the folder and name with no suffix or extension.
             If _filePath.Length > DefaultFileExtension.Length Then
