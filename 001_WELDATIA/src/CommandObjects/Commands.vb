@@ -187,6 +187,7 @@ Namespace CommandObjects
         Case WorkPageKeys.メイン_設計住宅性能評価 : result = Me.Main_Planning
         Case WorkPageKeys.申請者等の概要 : result = Me.Planning_Person
         Case WorkPageKeys.申請物件概要 : result = Me.Planning_Property
+        Case WorkPageKeys.建築確認申請物件読込 : result = Me.Planning_ReadVerify
         Case WorkPageKeys.BELS_申請書 : result = Me.BELS_Planning_Application
         Case WorkPageKeys.BELS_設計内容説明書 : result = Me.BELS_Planning_Description
         Case WorkPageKeys.BELS_掲載承諾書 : result = Me.BELS_Written_consent
