@@ -353,10 +353,10 @@ Namespace CommandObjects
             If Not errFlag Then
                 xmlRoot = CType(nodeListSinseisho.Item(0), XmlElement)
                 nodeListDan = xmlRoot.GetElementsByTagName("第一面")
-                ' Unlike the 第二面 and 第三面 blocks below, this block has no Count guard. It therefore
-                ' needs a 第一面 element under the first 計画書 to be present.
+                ' Like the 第二面 and 第三面 blocks below, the 申請者 fields are read only when a 第一面
+                ' element exists under the first 計画書.
                 xmlRootDan = CType(nodeListDan.Item(0), XmlElement)
-                If Not errFlag Then
+                If Not errFlag AndAlso nodeListDan.Count > 0 Then
                     nodeListDan = xmlRootDan.GetElementsByTagName("申請者")
                     ' 住所_ks_jyuusho
                     value = getXmlContentsByElement(nodeListDan.Item(0), "住所")
@@ -744,23 +744,27 @@ Namespace CommandObjects
 
                     '建築物の階数
                     nodeListDan = xmlRootDan.GetElementsByTagName("建築物の階数")
+                    If nodeListDan.Count > 0 Then
                     'ks_tate_kai 建築物の階数_地上
                     value = getXmlContentsByElement(nodeListDan.Item(0), "地上")
                     ' Storey counts are stored as text exactly as found, and "" is stored when the
-                    ' element is absent. 建築物の階数 and 構造 must exist under 第三面, because
-                    ' getXmlContentsByElement needs a non-Nothing element.
+                    ' element is absent. When 建築物の階数 or 構造 is missing under 第三面, its fields
+                    ' keep the values left by Overview.ClearAll.
                     document.Overview.SetValue(DocumentObjects.DocumentOverviewKeys.地上, value)
                     'ks_tate_reskai_kai 建築物の階数_地下
                     value = getXmlContentsByElement(nodeListDan.Item(0), "地下")
                     document.Overview.SetValue(DocumentObjects.DocumentOverviewKeys.地下, value)
+                    End If
                     '建築物の構造
                     nodeListDan = xmlRootDan.GetElementsByTagName("構造")
+                    If nodeListDan.Count > 0 Then
                     'ks_kouzou_syuyou 主要構造
                     value = getXmlContentsByElement(nodeListDan.Item(0), "主要")
                     document.Overview.SetValue(DocumentObjects.DocumentOverviewKeys.構造, value)
                     'ks_kouzou_itibu 一部
                     value = getXmlContentsByElement(nodeListDan.Item(0), "一部")
                     document.Overview.SetValue(DocumentObjects.DocumentOverviewKeys.一部, value)
+                    End If
                     '該当する地域の区分
                     nodeListDan = xmlRoot.GetElementsByTagName("第三面")
                     'ks_chiiki 該当する地域の区分
