@@ -401,7 +401,7 @@ Namespace CommandObjects
                 xnItem = xnSummary.GetElementsByTagName("shinseisya")
                 '  表面
                 '   1人目
-                If Not alert Then
+                If Not alert AndAlso xnItem.Count > 0 Then
                     ' These are the first applicant's fields, taken from the first shinseisya
                     ' element. Tags missing from it are written as empty strings.
                     value = getXmlContentsByElement(xnItem.Item(0), "kaisya_kana")
