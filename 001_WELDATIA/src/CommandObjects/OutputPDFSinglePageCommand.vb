@@ -149,7 +149,7 @@ Public Class OutputPDFSinglePageCommand
                                     pg.FontRatio = 0.85D
                             End Select
 
-                            doInit = True
+                            doInit = False
                         End If
 
                         ' Layouts are added in TemplateItems order, and title rows are inserted at
