@@ -99,7 +99,12 @@ Public Class ReferenceCommand
             ' With no resolver, Load does not fetch external resources such as DTDs or external
             ' entities referenced by the file.
             xmlDoc.XmlResolver = Nothing
-            xmlDoc.Load(fname)
+            Try
+                xmlDoc.Load(fname)
+            Catch ex As Xml.XmlException
+                MessageBox.Show(Root.MainWindow, ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return
+            End Try
 
             Dim rootElement As Xml.XmlElement = xmlDoc.DocumentElement
             ' The file is checked before anything is changed, so a rejected file leaves the
@@ -237,6 +242,7 @@ Public Class ReferenceCommand
     Private Function getXmlContentsByElement(ByVal xmlElement As Xml.XmlElement, ByVal tagName As String) As String
         Dim result As String = ""
         '
+        If IsNothing(xmlElement) Then Return result
         Dim xmlNodes As Xml.XmlNodeList = xmlElement.GetElementsByTagName(tagName)
         ' GetElementsByTagName searches all descendants, not only direct children, and matches the
         ' exact tag name. The first match in document order is used. With no match the result is
@@ -246,6 +252,21 @@ Public Class ReferenceCommand
             result = xmlNodes.Item(0).InnerText
         End If
         Return result
+    End Function
+
+    ''' <summary>
+    ''' 指定位置の子要素の値を取得する
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Function getChildText(ByVal node As Xml.XmlNode, ByVal index As Integer) As String
+        Dim pos As Integer = 0
+        For Each child As Xml.XmlNode In node.ChildNodes
+            If child.NodeType = Xml.XmlNodeType.Element Then
+                If pos = index Then Return child.InnerText
+                pos += 1
+            End If
+        Next
+        Return ""
     End Function
 
     ''' <summary>
@@ -442,7 +463,7 @@ Public Class ReferenceCommand
                 xmlElements = buildingNodes.Item(0)
                 xmlNodes = xmlElements.GetElementsByTagName("第一面")
                 xmlElements = xmlNodes.Item(0)
-                If isSkip = False Then
+                If isSkip = False AndAlso Not IsNothing(xmlElements) Then
                     '申請者
                     xmlNodes = xmlElements.GetElementsByTagName("申請者")
                     ' This 申請者 lookup runs inside 第一面, whereas canImport looked for 申請者 anywhere
@@ -471,8 +492,8 @@ Public Class ReferenceCommand
                                 ' company name, child 2 is the person's name, and child 0 is not
                                 ' read. Reordering the child elements in the file moves values
                                 ' into the wrong fields.
-                                Dim kaisya As String = cn.ChildNodes(1).InnerText
-                                Dim simei As String = cn.ChildNodes(2).InnerText
+                                Dim kaisya As String = getChildText(cn, 1)
+                                Dim simei As String = getChildText(cn, 2)
                                 Select Case cnt
                                     Case 0
                                         doc.ApplicationSummary.SetValue(DocumentObjects.DocumentApplicationSummaryKeys.設計_申請者1_会社名, kaisya)
@@ -550,16 +571,16 @@ Public Class ReferenceCommand
                                     ' kana, 3 company, 4 name, 5 postal code, 6 prefecture, 7 city
                                     ' or county, 8 ward or town, 9 street number, 10 phone. Child
                                     ' 0 is not read.
-                                    Dim kana As String = cn.ChildNodes(1).InnerText
-                                    Dim ka As String = cn.ChildNodes(2).InnerText
-                                    Dim cp As String = cn.ChildNodes(3).InnerText
-                                    Dim c As String = cn.ChildNodes(4).InnerText
-                                    Dim yu As String = cn.ChildNodes(5).InnerText
-                                    Dim [to] As String = cn.ChildNodes(6).InnerText
-                                    Dim shi As String = cn.ChildNodes(7).InnerText
-                                    Dim ku As String = cn.ChildNodes(8).InnerText
-                                    Dim ch As String = cn.ChildNodes(9).InnerText
-                                    Dim de As String = cn.ChildNodes(10).InnerText
+                                    Dim kana As String = getChildText(cn, 1)
+                                    Dim ka As String = getChildText(cn, 2)
+                                    Dim cp As String = getChildText(cn, 3)
+                                    Dim c As String = getChildText(cn, 4)
+                                    Dim yu As String = getChildText(cn, 5)
+                                    Dim [to] As String = getChildText(cn, 6)
+                                    Dim shi As String = getChildText(cn, 7)
+                                    Dim ku As String = getChildText(cn, 8)
+                                    Dim ch As String = getChildText(cn, 9)
+                                    Dim de As String = getChildText(cn, 10)
                                     Select Case cnt
                                         Case 0
                                             doc.ApplicationSummary.SetValue(DocumentObjects.DocumentApplicationSummaryKeys.設計_建築主1_会社名カナ, kana)
@@ -672,20 +693,20 @@ Public Class ReferenceCommand
                                     ' registration, 3 registration number, 4 name, 8 office or
                                     ' company name, 9 postal code, 10 to 13 address parts, 14
                                     ' phone. Child 0 is not read.
-                                    Dim sikaku As String = cn.ChildNodes(1).InnerText
-                                    Dim kentiku As String = cn.ChildNodes(2).InnerText
-                                    Dim [NoT] As String = cn.ChildNodes(3).InnerText
-                                    Dim simei As String = cn.ChildNodes(4).InnerText
-                                    Dim jimusyoSikaku As String = cn.ChildNodes(5).InnerText
-                                    Dim jimusyoTouroku As String = cn.ChildNodes(6).InnerText
-                                    Dim jimusyoNoT As String = cn.ChildNodes(7).InnerText
-                                    Dim kaisya As String = cn.ChildNodes(8).InnerText
-                                    Dim yuubin As String = cn.ChildNodes(9).InnerText
-                                    Dim todoshuken As String = cn.ChildNodes(10).InnerText
-                                    Dim shikutyouson As String = cn.ChildNodes(11).InnerText
-                                    Dim ku As String = cn.ChildNodes(12).InnerText
-                                    Dim banti As String = cn.ChildNodes(13).InnerText
-                                    Dim denwa As String = cn.ChildNodes(14).InnerText
+                                    Dim sikaku As String = getChildText(cn, 1)
+                                    Dim kentiku As String = getChildText(cn, 2)
+                                    Dim [NoT] As String = getChildText(cn, 3)
+                                    Dim simei As String = getChildText(cn, 4)
+                                    Dim jimusyoSikaku As String = getChildText(cn, 5)
+                                    Dim jimusyoTouroku As String = getChildText(cn, 6)
+                                    Dim jimusyoNoT As String = getChildText(cn, 7)
+                                    Dim kaisya As String = getChildText(cn, 8)
+                                    Dim yuubin As String = getChildText(cn, 9)
+                                    Dim todoshuken As String = getChildText(cn, 10)
+                                    Dim shikutyouson As String = getChildText(cn, 11)
+                                    Dim ku As String = getChildText(cn, 12)
+                                    Dim banti As String = getChildText(cn, 13)
+                                    Dim denwa As String = getChildText(cn, 14)
 
                                     Select Case cnt2
                                         Case 0
@@ -768,16 +789,16 @@ Public Class ReferenceCommand
                                     ' Positional layout of a contractor slot: 1 name, 2 permit, 3
                                     ' permit number, 4 company, 5 postal code, 6 to 9 address
                                     ' parts, 10 phone. Child 0 is not read.
-                                    Dim ko_simei As String = cn.ChildNodes(1).InnerText
-                                    Dim ko_kokyo As String = cn.ChildNodes(2).InnerText
-                                    Dim ko_NoT As String = cn.ChildNodes(3).InnerText
-                                    Dim ko_kaisya As String = cn.ChildNodes(4).InnerText
-                                    Dim ko_yuubin As String = cn.ChildNodes(5).InnerText
-                                    Dim ko_todoshu As String = cn.ChildNodes(6).InnerText
-                                    Dim ko_shikutyouson As String = cn.ChildNodes(7).InnerText
-                                    Dim ko_ku As String = cn.ChildNodes(8).InnerText
-                                    Dim ko_banti As String = cn.ChildNodes(9).InnerText
-                                    Dim ko_denwa As String = cn.ChildNodes(10).InnerText
+                                    Dim ko_simei As String = getChildText(cn, 1)
+                                    Dim ko_kokyo As String = getChildText(cn, 2)
+                                    Dim ko_NoT As String = getChildText(cn, 3)
+                                    Dim ko_kaisya As String = getChildText(cn, 4)
+                                    Dim ko_yuubin As String = getChildText(cn, 5)
+                                    Dim ko_todoshu As String = getChildText(cn, 6)
+                                    Dim ko_shikutyouson As String = getChildText(cn, 7)
+                                    Dim ko_ku As String = getChildText(cn, 8)
+                                    Dim ko_banti As String = getChildText(cn, 9)
+                                    Dim ko_denwa As String = getChildText(cn, 10)
 
                                     Select Case cnt2
                                         Case 0
