@@ -12,6 +12,9 @@ Namespace CommonDataObjects
     ''' </summary>
     Protected activating As Boolean = False
 
+    ' Set by Close so that Dispose leaves saving to Close.
+    Private _closing As Boolean = False
+
 #Region " 保存するデータプロパティ "
     Protected _title As String = ""
     Public Shared ReadOnly DefaultFileExtension As String = ".eriasu"
@@ -35,8 +38,9 @@ Namespace CommonDataObjects
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If Not _disposed Then
             If disposing Then
-                ' Disposing with disposing=True writes the document back to its current path.
-                SaveDocument(_filePath)
+                ' Disposing with disposing=True outside Close writes the document back to its
+                ' current path. Close has already handled saving itself.
+                If Not _closing Then SaveDocument(_filePath)
             End If
 
             ' Clears the collection's active item if it is this one, so the collection does not
@@ -488,7 +492,10 @@ Namespace CommonDataObjects
         End If
 
         ' The item is disposed only when saving succeeded or was not requested.
-        If result Then Dispose(True)
+        If result Then
+            _closing = True
+            Dispose(True)
+        End If
 
         Return result
     End Function
