@@ -6,7 +6,7 @@ Public Class DatePickerEx
         Get
             Dim result As Date = Date.MinValue
             ' While unchecked this always returns Date.MinValue, whatever date the picker holds.
-            If IsChecked = True Then
+            If IsChecked = True AndAlso _datePicker.SelectedDate.HasValue Then
                 result = _datePicker.SelectedDate.Value
             End If
             Return result
