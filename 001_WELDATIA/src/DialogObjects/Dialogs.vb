@@ -65,7 +65,7 @@ Namespace Global.DialogObjects
             Dim dlg As New OptionDialog(Me._root)
             Dim res As DialogResult = dlg.ShowDialog()
             dlg.Dispose()
-            Return System.Windows.Forms.DialogResult.Cancel
+            Return res
         End Function
     End Class
 End Namespace
