@@ -66,6 +66,8 @@ Public Class OptionTests
                                                 Sub(dlg)
                                                     Find(dlg, "currentFolderPathTextBox").Text = dataHome
                                                     EnterCommonFolder(dlg, shared_)
+                                                    ' Clicking into the box again keeps the folder just entered.
+                                                    Find(dlg, "_localAppDataPathTextBox").Focus()
                                                     Find(dlg, "_evaluationOrganizationNameTextBox").Text = "試験評価機関"
                                                     Find(dlg, "_personNameTextBox").Text = "代表 花子"
                                                     CType(Find(dlg, "clearFileAccessHistrysButton"), Button).PerformClick()

@@ -217,7 +217,9 @@ Public Class OptionDialog
 
     Private Sub _localAppDataPathTextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles _localAppDataPathTextBox.GotFocus
         ' This remembers the path so LostFocus can restore it if the new folder is refused.
-        Me._oldCommonFilePath = Me._localAppDataPathTextBox.Text
+        If Me._newCommonFliePath.Length = 0 Then
+            Me._oldCommonFilePath = Me._localAppDataPathTextBox.Text
+        End If
 
     End Sub
 
@@ -226,7 +228,7 @@ Public Class OptionDialog
         If CheckNewFolder(Me._localAppDataPathTextBox.Text) Then
             Me._newCommonFliePath = _localAppDataPathTextBox.Text
         Else
-            Me._localAppDataPathTextBox.Text = _oldCommonFilePath
+            Me._localAppDataPathTextBox.Text = If(Me._newCommonFliePath.Length > 0, Me._newCommonFliePath, _oldCommonFilePath)
         End If
     End Sub
     Private Sub _localAppDataPathRefButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _localAppDataPathRefButton.Click
@@ -235,11 +237,13 @@ Public Class OptionDialog
         browsDialog.SelectedPath = Me._localAppDataPathTextBox.Text
         ' This must be set before CheckNewFolder so commonFileCheck can tell whether the folder
         ' changed.
-        Me._oldCommonFilePath = Me._localAppDataPathTextBox.Text
+        If Me._newCommonFliePath.Length = 0 Then
+            Me._oldCommonFilePath = Me._localAppDataPathTextBox.Text
+        End If
         If browsDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             ' Choosing the same folder skips the write check and leaves the pending new path as it
             ' is.
-            If browsDialog.SelectedPath = _oldCommonFilePath Then
+            If browsDialog.SelectedPath = Me._localAppDataPathTextBox.Text Then
                 browsDialog.Dispose()
                 Exit Sub
             End If
@@ -265,9 +269,9 @@ Public Class OptionDialog
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub _okButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _okButton.Click
-        ' These controls are hidden in the designer, yet this check still applies to the loaded
-        ' setting.
-        If Not Me._useDefaultExternalFontFileCheckBox.Checked Then
+        ' These controls are hidden in the designer, so this check applies only while they are
+        ' shown.
+        If Not Me._useDefaultExternalFontFileCheckBox.Checked AndAlso Me._externalCharacterFileNameTextBox.Visible Then
             If Not File.Exists(Me._externalCharacterFileNameTextBox.Text) Then
                 Dim msg As String = "Windows標準の外字ファイル以外を使用する場合、" & vbCrLf & _
                            "有効な外字ファイル名を指定してください。"
