@@ -110,6 +110,9 @@ Public Class AboutBuildingTests
                       Sub(dialog)
                           C(Of TextBox)(dialog, "_searchMunicipalityTextBox").Text = "奥多摩"
                           C(Of Button)(dialog, "_searchNextButton").PerformClick()
+                          ' Picking the shorter entry by hand and searching back finds the match again.
+                          C(Of ListBox)(dialog, "_energySavingRegionTypeListBox").SelectedIndex = 1
+                          C(Of Button)(dialog, "_searchPreviousButton").PerformClick()
                           C(Of Button)(dialog, "_okButton").PerformClick()
                       End Sub)
         Finally

@@ -388,7 +388,7 @@ Partial Public Class RegionDialog
             If searchDierction = SearchDirections.前 Then
                 ' Backward search looks only at the text before the current match; LastIndexOf on
                 ' this prefix is already an absolute position.
-                srcStr = erc.MunicipalityText.Substring(0, Me._startPosition)
+                srcStr = erc.MunicipalityText.Substring(0, Math.Min(Me._startPosition, erc.MunicipalityText.Length))
             Else
                 ' When the text ends before the end of the current match, srcStr stays empty, so
                 ' this item reports no further match.
@@ -538,7 +538,7 @@ Partial Public Class RegionDialog
             Exit Sub
         End If
 
-        If senderBtn Is Me._searchPreviousButton Then
+        If cnt > 0 AndAlso senderBtn Is Me._searchPreviousButton Then
             ' 前ボタン押下時の処理
             If cIndex = -1 Then
                 ' With nothing selected, backward search starts at the last item and forward
@@ -560,7 +560,7 @@ Partial Public Class RegionDialog
                 ' At most cnt searches run, so the loop ends even when no item matches.
                 lno += 1
             Loop Until Not erc Is Nothing OrElse lno = cnt
-        ElseIf senderBtn Is Me._searchNextButton Then
+        ElseIf cnt > 0 AndAlso senderBtn Is Me._searchNextButton Then
             ' 次ボタン押下時の処理
             If cIndex = -1 Then
                 cIndex = 0
