@@ -105,7 +105,12 @@ Public Class DocumentTests
     End Sub
 
     <Fact>
-    Public Sub FileOfAnotherMajorVersionIsRefused()
+    Public Sub FileOfAnotherKindOrMajorVersionIsRefused()
+        Dim otherPath = Path.Combine(_folder, "other.weldatia")
+        File.WriteAllText(otherPath, "<Other><Datas /></Other>")
+        Assert.Null(_root.Documents.Open(otherPath))
+        Assert.EndsWith("のファイルではありません。" & Environment.NewLine & Environment.NewLine & "ファイル名: '" & otherPath & "'", Assert.Single(_dialogs.Texts))
+
         For Each version In {"2.00.0000", "0.90.0000"}
             Dim filePath = Path.Combine(_folder, "v" & version & ".weldatia")
             File.WriteAllText(filePath, "<Document DataID=""WELDATIA"" DataVersion=""" & version & """><Datas><Properties SubjectName=""X"" /></Datas></Document>")

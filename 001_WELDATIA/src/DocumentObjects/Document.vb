@@ -78,6 +78,7 @@ Namespace DocumentObjects
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If Not _disposed Then
                 If disposing Then
+                    UnLockDocumentFile()
                     If _workPages IsNot Nothing Then
                         'ワークシートコレクションのDispose
                         Do While _workPages.Count > 0
@@ -302,8 +303,10 @@ Namespace DocumentObjects
             Dim fileDataInfo As New FileTypeInfo
             If returnType = OpenErrorType.Success Then
                 'ファイルの種類
+                ' An imported application .xml carries no DataID or DataVersion, so only other
+                ' files are refused when they lack them.
                 If Not GetFileDataInfo(xmlDocument, fileDataInfo) Then
-                    If IsNothing(fileDataInfo) Then returnType = OpenErrorType.FileTypeError
+                    If System.IO.Path.GetExtension(filePath) <> ".xml" Then returnType = OpenErrorType.FileTypeError
                 End If
                 '
             End If
@@ -424,13 +427,12 @@ Namespace DocumentObjects
                     oldfileTemporary = Nothing
                 End If
                 If fileTemporary IsNot Nothing Then
-                    fileTemporary.OwnerCollection.Remove(oldfileTemporary)
+                    fileTemporary.OwnerCollection.Remove(fileTemporary)
                     fileTemporary = Nothing
-                    Root.TemporaryFiles.Remove(fileTemporary)
                 End If
             End Try
             If fileTemporary IsNot Nothing Then
-                fileTemporary.OwnerCollection.Remove(oldfileTemporary)
+                fileTemporary.OwnerCollection.Remove(fileTemporary)
                 fileTemporary = Nothing
             End If
             Return oldfileTemporary
