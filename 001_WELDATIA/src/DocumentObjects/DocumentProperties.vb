@@ -400,14 +400,16 @@ Public Class Documents
 	Public Function Close() As Boolean
 		Dim result As Boolean = True
 		' Closed from last to first, stopping at the first document that refuses to close. The
-		' collection is still cleared afterwards, and the result is False.
+		' collection is then left uncleared, and the result is False.
 		For index As Integer = MyBase.Count - 1 To 0 Step -1
 			If Not Me.ItemAt(index).Close() Then
 				result = False
 				Exit For
 			End If
 		Next
-		Me.Clear()
+		If result Then
+			Me.Clear()
+		End If
 		Return result
 	End Function
 
