@@ -394,15 +394,15 @@ Partial Public Class DocumentTemplateWorkPageDesign
         ' Strict Off allows.
         Dim val As Object = String.Empty
 
-        ' If either the design value or the reference is blank, the result is an empty string
-        ' rather than "―", so callers can tell "not judged" from "fails".
-        If val1.Trim.Length = 0 OrElse val2.Trim.Length = 0 Then
+        ' If the design value is blank, or the reference is blank or "-", the result is an empty
+        ' string rather than "―", so callers can tell "not judged" from "fails".
+        If val1.Trim.Length = 0 OrElse val2.Trim.Length = 0 OrElse val2.Trim = "-" Then
             Return val  ' 空文字を戻します
         End If
 
         ' A design value equal to the reference passes. For example, in region 6 a UA of 0.87
-        ' gives "適" and 0.88 gives "―". A reference of "-" is not empty, so it still reaches this
-        ' numeric comparison.
+        ' gives "適" and 0.88 gives "―". A reference of "-" never reaches this numeric
+        ' comparison.
         If Belsara.Utilitys.ConvertValue.ToDouble(val1) <= Belsara.Utilitys.ConvertValue.ToDouble(val2) Then
             Return "適"
         Else
