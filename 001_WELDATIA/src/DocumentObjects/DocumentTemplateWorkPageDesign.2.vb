@@ -470,7 +470,7 @@ Namespace DocumentObjects
                 End If
                 '一次エネ太陽光除く削減量
                 Dim EneTaiyo_削減量 As String = ""
-                If PrimaryEne_設計.Length > 0 Then
+                If PrimaryEne_設計.Length > 0 AndAlso TotalPrimaryEne_基準.Length > 0 Then
                     EneTaiyo_削減量 = Format(ConvertValue.ToDouble(TotalPrimaryEne_基準) - ConvertValue.ToDouble(PrimaryEne_設計), "0.0")
                 End If
                 '一次エネ太陽光除く削減率
@@ -512,7 +512,7 @@ Namespace DocumentObjects
                 End If
                 '一次エネ全体削減量
                 Dim EneTotal_削減量 As String = ""
-                If Ene_設計.Length > 0 Then
+                If Ene_設計.Length > 0 AndAlso TotalPrimaryEne_基準.Length > 0 Then
                     EneTotal_削減量 = Format(ConvertValue.ToDouble(TotalPrimaryEne_基準) - ConvertValue.ToDouble(Ene_設計), "0.0")
                 End If
                 '一次エネ全体削減率
