@@ -420,7 +420,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
             ' ZEH Oriented (20 % up to but not including 75 %) also requires more than one storey
             ' above ground, so a one-storey building always gets "－".
             If strZero = "適合" Then
-                Dim 建物層数 As Integer = _document.Overview.GetValue(DocumentOverviewKeys.地上)
+                Dim 建物層数 As Integer = ConvertValue.ToInt(_document.Overview.GetValue(DocumentOverviewKeys.地上))
                 If 建物層数 > 1 Then
                     strZero = "適合"
                 Else
