@@ -196,9 +196,9 @@ Partial Public Class DocumentTemplateWorkPageDesign
                     homeEnergyConsumption1_設計GJ = Strings.Format(gj, "#,0.0")
                     flg = True
                 Else
-                    ' If any of the eight inputs is blank, this returns before the totals are
-                    ' written, so the previously stored MJ/GJ totals stay as they were.
-                    Return True
+                    ' If any of the eight inputs is blank, the stored MJ/GJ totals are cleared
+                    ' and the derived values are recalculated.
+                    flg = True
                 End If
 
                 SetValue(DocumentDesignKeys.ゼロエネH28V26_一次エネ消費量_再生エネ除_設計MJ, homeEnergyConsumption1_設計)
