@@ -78,7 +78,7 @@ Namespace DocumentObjects
           '設計内容(1面 性能基準)=誘導以外の仕様基準で、選択内容が変更された場合
           '2020.02.14 修正開始
           '旧基準の場合、UA値非表示
-          If (Not _document.Properties.ApplicationDtStyle.Equals(ApplicationDtStyle.旧基準)) AndAlso GetBoolValue(DocumentDesignKeys.第四面_外皮性能住宅_仕様基準) Then
+          If _document.Properties.ApplicationDtStyle.Equals(ApplicationDtStyle.旧基準) AndAlso GetBoolValue(DocumentDesignKeys.第四面_外皮性能住宅_仕様基準) Then
             SetValue(DocumentDesignKeys.設計内容第二面_性能基準_外皮平均熱貫流率_基準値, "")
             SetValue(DocumentDesignKeys.設計内容第二面_性能基準_平均日射熱取得率_基準値, "")
             SetValue(DocumentDesignKeys.設計内容第二面_外皮基準_基準値, "")
