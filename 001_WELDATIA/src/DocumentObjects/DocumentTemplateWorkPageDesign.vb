@@ -442,6 +442,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                         End If
                         SetValue(dataKey, CStr(cellValue))
                         dataKey = DocumentDesignKeys.ゼロエネH28_UA値_設計値 'H28基準の要素追加
+                        SetValue(dataKey, CStr(cellValue))
                     Case DocumentDesignKeys.設計内容第二面_性能基準_平均日射熱取得率_設計値
                         If Versioned.IsNumeric(cellValue) Then
                             Dim wkValue As Decimal = ConvertValue.ToDecimal(CStr(cellValue))
@@ -454,6 +455,7 @@ Partial Public Class DocumentTemplateWorkPageDesign
                         End If
                         SetValue(dataKey, CStr(cellValue))
                         dataKey = DocumentDesignKeys.ゼロエネH28_ηAC値_設計値 'H28基準の要素追加
+                        SetValue(dataKey, CStr(cellValue))
                 End Select
 
             Case 320 '第一面(一名) プルダウン項目
