@@ -60,6 +60,7 @@ Namespace DocumentObjects
         ''' </summary>
         Public Overrides Sub Clear()
             MyBase.Clear()
+            _activeGroup = Nothing
             For Each item As Group In Me
                 item.Clear()
             Next
