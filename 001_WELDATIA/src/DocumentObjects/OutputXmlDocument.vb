@@ -554,8 +554,8 @@ Public Class OutputXmlDocument
             End Select
 
             Belsara.Utilitys.XmlTools.AppendElement(target, "hyouka_h", output, True)                   '評価の方法
-            ' other_h is only filled when code "2" was chosen. Any other method leaves it empty.
-            If output = "2" Then
+            ' other_h is only filled when code "4" was chosen. Any other method leaves it empty.
+            If output = "4" Then
                 output = _document.Overview.GetValue(DocumentOverviewKeys.一次エネ国土交通大臣_方法)              '評価の方法
             Else
                 output = ""
