@@ -412,7 +412,7 @@ Namespace DocumentObjects
                         ' property number, the character at index 13 is skipped, and four
                         ' characters from index 14 go to the specific code.
                         Case "fudosanid"
-                            If subNode.InnerText.Length >= 16 Then
+                            If subNode.InnerText.Length >= 18 Then
                                 '不動産ID（不動産番号13桁）
                                 _document.TemplateDesign.SetValue(DocumentDesignKeys.第三面_不動産ID不動産番号13桁, subNode.InnerText.Substring(0, 13))
                                 '不動産ID（特定コード4桁）
@@ -885,37 +885,37 @@ Namespace DocumentObjects
                                 ' even when they hold text.
                                 Case "s_kaisya"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_会社名, plateNode.InnerText)
                                         End If
                                     End If
                                 Case "s_syozoku"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_所属, plateNode.InnerText)
                                         End If
                                     End If
                                 Case "s_name"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_氏名, plateNode.InnerText)
                                         End If
                                     End If
                                 Case "s_zip"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_住所上段, plateNode.InnerText)
                                         End If
                                     End If
                                 Case "s_address1"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_住所中段, plateNode.InnerText)
                                         End If
                                     End If
                                 Case "s_tel"
                                     If paper Then
-                                        If subNode.InnerText.Trim.Length > 0 Then
+                                        If plateNode.InnerText.Trim.Length > 0 Then
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書送付先_電話番号, plateNode.InnerText)
                                         End If
                                     End If
@@ -923,15 +923,15 @@ Namespace DocumentObjects
                                 ' sougoumon state. They always write to the addressee block when
                                 ' the tested text is not blank.
                                 Case "a_kaisya"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書宛先_会社名, plateNode.InnerText)
                                     End If
                                 Case "a_syozoku"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書宛先_所属, plateNode.InnerText)
                                     End If
                                 Case "a_name"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_請求書宛先_氏名, plateNode.InnerText)
                                     End If
                                 ' "0" means electronic filing and "1" means paper filing. Any
@@ -946,19 +946,19 @@ Namespace DocumentObjects
                                 ' The contact fields are written only when the tested text is not
                                 ' blank after Trim.
                                 Case "r_kaisya"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_審査結果の連絡先_会社, plateNode.InnerText)
                                     End If
                                 Case "r_syozoku"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_審査結果の連絡先_所属, plateNode.InnerText)
                                     End If
                                 Case "r_name"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_審査結果の連絡先_氏名, plateNode.InnerText)
                                     End If
                                 Case "r_mail"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If plateNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_審査結果の連絡先_MAIL, plateNode.InnerText)
                                     End If
                             End Select
@@ -1090,11 +1090,11 @@ Namespace DocumentObjects
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_住宅性能評価, True)
                                     End Select
                                 Case "h_heigan_h"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_住宅性能評価番号, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_hdt"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_住宅性能評価申請日, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_lc"
@@ -1103,11 +1103,11 @@ Namespace DocumentObjects
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_長期, True)
                                     End Select
                                 Case "h_heigan_l"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_長期番号, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_ldt"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_長期申請日, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_cc"
@@ -1116,11 +1116,11 @@ Namespace DocumentObjects
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_低炭素, True)
                                     End Select
                                 Case "h_heigan_c"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_低炭素番号, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_cdt"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_低炭素申請日, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_ic"
@@ -1129,11 +1129,11 @@ Namespace DocumentObjects
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_性能向上, True)
                                     End Select
                                 Case "h_heigan_i"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_性能向上番号, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_idt"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_性能向上申請日, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_ec"
@@ -1142,11 +1142,11 @@ Namespace DocumentObjects
                                             _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_省エネ適判, True)
                                     End Select
                                 Case "h_heigan_e"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_省エネ適判番号, heiganNode.InnerText)
                                     End If
                                 Case "h_heigan_edt"
-                                    If subNode.InnerText.Trim.Length > 0 Then
+                                    If heiganNode.InnerText.Trim.Length > 0 Then
                                         _document.TemplateDesign.SetValue(DocumentDesignKeys.申込書_併願_省エネ適判申請日, heiganNode.InnerText)
                                     End If
                                 Case "PaperPublishing"
