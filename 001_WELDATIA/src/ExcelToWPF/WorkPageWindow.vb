@@ -398,6 +398,7 @@ Partial Public Class WorkPageWindow
 
         Me.ExcelCellManagers.Clear()
         Me.DataDictionaries.Clear()
+        Me._maskRectangles.Clear()
 
     End Sub
 
@@ -725,10 +726,10 @@ Partial Public Class WorkPageWindow
             Select Case item.DataKey
                 Case 1010001,
                      20010001
-                    If Today < "2024/04/01" Then
-                        ctrl.SelectedDate = "2024/04/01"
+                    If Today < New Date(2024, 4, 1) Then
+                        ctrl.SelectedDate = New Date(2024, 4, 1)
                     End If
-                    ctrl._datePicker.DisplayDateStart = "2024/04/01"
+                    ctrl._datePicker.DisplayDateStart = New Date(2024, 4, 1)
             End Select
         End If
 
@@ -1103,8 +1104,8 @@ Partial Public Class WorkPageWindow
         '中央配置でない時、はみ出し部分は折り返して省略表示する
         If item.AlignHorizontal <> ExcelHorizontalAlignTypes.Center Then
             ' And binds tighter than OrElse. The label wraps when it is a data label with no text,
-            ' or when its text is wider than the control.
-            If item.DataKey > 0 And ctrl.Text.Length = 0 OrElse sizeString.Width > ctrl.Width Then
+            ' or when its text is wider than the cell.
+            If item.DataKey > 0 And ctrl.Text.Length = 0 OrElse sizeString.Width > item.Width Then
                 ctrl.TextWrapping = System.Windows.TextWrapping.Wrap
                 ctrl.TextTrimming = System.Windows.TextTrimming.CharacterEllipsis
             Else
@@ -1716,7 +1717,7 @@ Partial Public Class WorkPageWindow
                                     Dim dtpckr As DatePickerEx = fe
 
                                     'セット前に年号補正の為に設定画面と同じフォーマットしセットする
-                                    Dim bufHit As String = Format(Date.Parse(buf), "yyyy/MM/dd")
+                                    Dim bufHit As String = If(IsDate(buf), Format(Date.Parse(buf), "yyyy/MM/dd"), "")
                                     Dim chk As Date = Date.MinValue
                                     If IsDate(buf) Then
                                         Dim cultureInfo = New CultureInfo("ja-JP", True)
@@ -1953,7 +1954,7 @@ Partial Public Class WorkPageWindow
                     ' keep their current state and are settled by RefreshRelatedControlls at the
                     ' end.
                     If ci IsNot Nothing AndAlso ci.ParentDataKey = 0 Then
-                        ctrl.IsEnabled = True
+                        ctrl.IsEnabled = Not (ci.IsReadOnly AndAlso (TypeOf ctrl Is System.Windows.Controls.TextBox OrElse TypeOf ctrl Is DatePickerEx))
                     End If
 
                     If TypeOf ctrl Is System.Windows.Controls.TextBlock Then
