@@ -33,9 +33,9 @@ Public Class TextBoxEx
 
         If e.KeyChar >= "0"c And _
         e.KeyChar <= "9"c Then
-            ' Length is read before the key lands and ignores the selection: iKetaAll = 3 refuses
-            ' a digit at length 4, not at length 3.
-            If Len(txtbox.Text) > iKetaAll Then
+            ' Length is read before the key lands, less the selection it replaces: iKetaAll = 3
+            ' refuses a digit at length 3.
+            If Len(txtbox.Text) - txtbox.SelectionLength >= iKetaAll Then
                 'Eventをキャンセル
                 e.Handled = True
             Else
@@ -104,7 +104,7 @@ Public Class TextBoxEx
         If e.KeyChar >= "0"c And _
         e.KeyChar <= "9"c Then
             ' The dot counts toward this length, under the same rule as InputNumeric.
-            If Len(txtbox.Text) > iKetaAll Then
+            If Len(txtbox.Text) - txtbox.SelectionLength >= iKetaAll Then
                 'Eventをキャンセル
                 e.Handled = True
                 Exit Sub
@@ -117,8 +117,9 @@ Public Class TextBoxEx
                 If Len(workchar(UBound(workchar))) = iD_keta Then
                     'Eventをキャンセル
                     '2011.12.19追加　ドラッグされた場合は入力させる
-                    If txtbox.SelectionLength > 0 Then
-                        ' A selection will be replaced, so the digit is allowed.
+                    If txtbox.SelectionLength > 0 OrElse txtbox.SelectionStart <= txtbox.Text.IndexOf(".") Then
+                        ' A selection will be replaced, or the caret is in the integer part, so the
+                        ' digit is allowed.
                         Exit Sub
                     End If
                     e.Handled = True
