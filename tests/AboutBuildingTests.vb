@@ -72,6 +72,12 @@ Public Class AboutBuildingTests
         Assert.Equal("6地域", C(Of ComboBox)(_page, "_thermalRegion").Text)
         Assert.Equal(New Date(2024, 5, 9), picker.Value.Date)
         Assert.Equal("12345678901", C(Of MaskedTextBox)(_page, "txtKoufuNO").Text.Replace("-", ""))
+
+        ' A date with parts missing leaves the picker as it was.
+        _doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計_交付年月日MM, "")
+        _doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計_交付年月日DD, "")
+        _doc.WorkPages(WorkPageKeys.申請物件概要).Activate(True)
+        Assert.Equal(New Date(2024, 5, 9), picker.Value.Date)
     End Sub
 
     <Fact>

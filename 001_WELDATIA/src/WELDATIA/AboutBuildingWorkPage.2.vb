@@ -305,15 +305,15 @@ Partial Public Class AboutBuildingWorkPage
                   _document.ApplicationSummary.GetValue(DocumentApplicationSummaryKeys.設計_交付年月日DD)
 
         ' "//" means all three date parts were empty. If only some parts are empty, the string is
-        ' not "//" and goes straight to CDate below. So the parts must be all filled or all empty.
+        ' not "//" and is skipped below unless it parses as a date.
         If kouhuNO = "//" Then
             '読み込みテンプレートの値を適用する
             If _root.ActiveDocument.Properties.OldFileFLG Then kouhuNO = _document.TemplateDesign.GetValue(DocumentDesignKeys.変更第一面一名_交付年月日)
         End If
-        ' Any value other than "//" reaches CDate, including a template value. It must parse as a
-        ' date under the current culture, or CDate throws InvalidCastException. When no date is
-        ' found, the picker's Checked and Value are left as they were.
-        If kouhuNO <> "//" Then
+        ' A value other than "//", including a template value, reaches CDate only if it parses as
+        ' a date under the current culture. Otherwise the picker's Checked and Value are left as
+        ' they were.
+        If kouhuNO <> "//" AndAlso IsDate(kouhuNO) Then
             dtpKOUFU_DT.Checked = True
             dtpKOUFU_DT.Value = CDate(kouhuNO)
         End If
