@@ -164,6 +164,7 @@ Partial Public Class AboutBuildingWorkPage
                     n += 1
                 Next
             End If
+            dialog.Dispose()
         Else
             Dim s As String = "都道府県を選択してください。"
             MessageBox.Show(s, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
