@@ -165,6 +165,12 @@ Public Class AboutBuildingTests
         Assert.Equal("0.75", design.GetValue(DocumentDesignKeys.ゼロエネH28V26_BEI))
         Assert.Equal("0.56", design.GetValue(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値))
         Assert.Equal("2.8", design.GetValue(DocumentDesignKeys.ゼロエネH28V26_ηAC値_設計値))
+
+        ' A row that shows dashes is taken as blank.
+        lines(4) = "冷房設備- -"
+        _page.GetType().GetMethod("_pdfdataH28V26", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_page, {lines, iRow, iRow2})
+        Assert.Equal("", design.GetValue(DocumentDesignKeys.ゼロエネH28V26_冷房_設計))
+        Assert.Equal("0.56", design.GetValue(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値))
     End Sub
 
 End Class

@@ -56,7 +56,7 @@ Partial Public Class AboutBuildingWorkPage
             Dim iRow2 As Integer = Array.FindIndex(stArray, Function(sLine As String) sLine.Contains(sFind))
 
             'UA値又は外皮平均熱貫流率のいずれかある時
-            If iRow > 0 OrElse iRow2 > 0 Then
+            If iRow >= 0 OrElse iRow2 >= 0 Then
                 ' The region is required only once the text looks like a report. An index of 0 or
                 ' -1 counts as not selected.
                 If _thermalRegion.SelectedIndex < 1 Then
@@ -144,7 +144,7 @@ Partial Public Class AboutBuildingWorkPage
 
         '一次エネ消費量の取得      H27｢(8)BEI｣/ H28_V25｢(7)BEI｣ / H28_V26｢(6)BEI ｣/  28V30｢(5)BEI ｣
         Select Case True
-            Case iRow > 0
+            Case iRow >= 0
                 'UA値
                 '   "UA値"がある行を探す
                 sFind = "UA値"
@@ -182,7 +182,7 @@ Partial Public Class AboutBuildingWorkPage
 
                 sFind = "(7)BEI"
 
-            Case iRow2 > 0
+            Case iRow2 >= 0
                 '外皮平均熱貫流率
                 '   "外皮平均熱貫流率"がある行を探す
                 sFind = "外皮平均熱貫流率"
@@ -330,8 +330,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_暖房_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_暖房_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei = stArray(0)
-            If stArray(1).Length > 0 Then iDenkaKijunGokei = stArray(1)
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei = stArray(0)
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei = stArray(1)
         End If
 
         sFind = "冷房設備"
@@ -341,8 +341,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_冷房_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_冷房_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "換気設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -351,8 +351,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_換気_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_換気_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "給湯設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -361,8 +361,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_給湯_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_給湯_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "照明設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -371,8 +371,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_照明_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_照明_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
 
         '    再エネ設備による一次エネルギー削減量（基準値）
@@ -438,9 +438,11 @@ Partial Public Class AboutBuildingWorkPage
         sFind = "外皮平均熱貫流率"    'iRow2
         ' iRow2 is taken from the caller and read directly, with no new search here. The first
         ' token after the label is the UA value.
-        sData = stArrayData(iRow2).Replace(sFind, "")
-        stArray = sData.Split(" ")
-        SetPdfData(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値, stArray(0).Trim)
+        If iRow2 >= 0 Then
+            sData = stArrayData(iRow2).Replace(sFind, "")
+            stArray = sData.Split(" ")
+            SetPdfData(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値, stArray(0).Trim)
+        End If
 
         '    ηAC値
         sFind = "ηAC"
@@ -482,8 +484,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_暖房_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_暖房_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei = CInt(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei = CInt(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei = CInt(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei = CInt(stArray(1))
         End If
         sFind = "冷房設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -492,8 +494,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_冷房_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_冷房_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "換気設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -502,8 +504,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_換気_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_換気_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "給湯設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -512,8 +514,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_給湯_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_給湯_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
         sFind = "照明設備"
         iRow = Array.FindIndex(stArrayData, Function(sLine As String) sLine.Contains(sFind))
@@ -522,8 +524,8 @@ Partial Public Class AboutBuildingWorkPage
             stArray = sData.Split(" ")
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_照明_設計, stArray(0))
             SetPdfData(DocumentDesignKeys.ゼロエネH28V26_照明_基準, stArray(1))
-            If stArray(0).Length > 0 Then iDenkaSekkeiGokei += CDbl(stArray(0))
-            If stArray(1).Length > 0 Then iDenkaKijunGokei += CDbl(stArray(1))
+            If IsNumeric(stArray(0)) Then iDenkaSekkeiGokei += CDbl(stArray(0))
+            If IsNumeric(stArray(1)) Then iDenkaKijunGokei += CDbl(stArray(1))
         End If
 
         '   再エネ設備による一次エネルギー削減量（基準値）
@@ -586,9 +588,11 @@ Partial Public Class AboutBuildingWorkPage
 
         '外皮平均熱貫流率λｓ Ｗ/(㎡･Ｋ）
         sFind = "外皮平均熱貫流率"    'iRow2
-        sData = stArrayData(iRow2).Replace(sFind, "")
-        stArray = sData.Split(" ")
-        SetPdfData(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値, stArray(0).Trim)
+        If iRow2 >= 0 Then
+            sData = stArrayData(iRow2).Replace(sFind, "")
+            stArray = sData.Split(" ")
+            SetPdfData(DocumentDesignKeys.ゼロエネH28V26_UA値_設計値, stArray(0).Trim)
+        End If
 
         'ηAC値
         sFind = "ηAC"
