@@ -1403,7 +1403,7 @@ Partial Public Class AboutPersonsWorkPageOld
         Me.txtKenComp_K_4.Name = "txtKenComp_K_4"
         Me.txtKenComp_K_4.Size = New System.Drawing.Size(495, 19)
         Me.txtKenComp_K_4.TabIndex = 0
-        Me.txtKenComp_K_4.Visible = False
+        Me.txtKenComp_K_4.Visible = True
         '
         'btnKenClear4
         '
