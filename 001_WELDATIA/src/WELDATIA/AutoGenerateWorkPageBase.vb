@@ -311,13 +311,14 @@ Public Partial Class AutoGenerateWorkPageBase
                 ' This allows one zoom step per 120 ms of Environment.TickCount. For example, a
                 ' step at tick 5000 blocks further steps until tick 5121. A zero delta zooms
                 ' nothing but still starts the wait.
-                If tickCount > _nextTickCount Then
+                Dim elapsed As Int64 = (CLng(tickCount) - CLng(_nextTickCount) + 4294967296L) Mod 4294967296L
+                If elapsed > 0 AndAlso elapsed < 4294967296L - 120L Then
                     If e.Delta > 0 Then
                         _parentForm.Root.Commands.ZoomIn.Click()
                     ElseIf e.Delta < 0 Then
                         _parentForm.Root.Commands.ZoomOut.Click()
                     End If
-                    _nextTickCount = tickCount + 120
+                    _nextTickCount = CInt((CLng(tickCount) + 120L + 2147483648L) Mod 4294967296L - 2147483648L)
                 End If
                 ' The event is marked handled even while waiting, so Ctrl+wheel never also
                 ' scrolls. Without Ctrl the wheel scrolls normally.
@@ -691,6 +692,11 @@ Public Partial Class AutoGenerateWorkPageBase
         ''' <remarks></remarks>
         Public Overrides Sub RefreshPage()
             ' The tabs are rebuilt from the template, and selection returns to the first tab.
+            For Each ti As TabInformation In Me._tabInformations
+                ti.WorkPageWindow.Dispose()
+                ti.Dispose()
+                ti.Tab.Dispose()
+            Next
             Me._tabInformations.Clear()
 
             Me._mainTabControl.TabPages.Clear()
@@ -705,6 +711,11 @@ Public Partial Class AutoGenerateWorkPageBase
         Public Overrides Sub RefreshSelectedTabPage()
 
             '' すべてのTabPageを削除
+            For Each ti As TabInformation In Me.TabInformations
+                ti.WorkPageWindow.Dispose()
+                ti.Dispose()
+                ti.Tab.Dispose()
+            Next
             Me.TabInformations.Clear()
             ' Like RefreshPage, this rebuilds every tab, not only the selected one.
             Me._mainTabControl.TabPages.Clear()
@@ -723,6 +734,9 @@ Public Partial Class AutoGenerateWorkPageBase
             Me.TabInformations.Clear()
 
             '--現在のシートで必要なラベルの種類、テキストの位置を取得する
+            If Me._templateWorkPageInfo IsNot Nothing Then
+                Me._templateWorkPageInfo.Dispose()
+            End If
             Me._templateWorkPageInfo = New TemplateWorkPageInfo(Me._document, Me.DisplayItemKey, WELDATIA.TemplateWorkPageInfo.TemplateWorkPageInfoPurposeKeys.画面)
 
             '--ページ情報の数だけループ
