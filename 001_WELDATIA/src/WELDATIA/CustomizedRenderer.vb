@@ -158,7 +158,8 @@ Public Class CustomizedRenderer
             Dim gradientEnd As Color = Color.FromArgb(255, 64, 64, 64)
             Dim item As ToolStripLabel = DirectCast(e.Item, ToolStripLabel)
             Dim toolStrip As ToolStrip = e.Item.GetCurrentParent()
-            Dim mousePt As Point = Control.MousePosition
+            Dim mousePt As Point = toolStrip.PointToClient(Control.MousePosition)
+            mousePt.Offset(-e.Item.Bounds.X, -e.Item.Bounds.Y)
 
             If e.Item.ContentRectangle.Contains(mousePt) Then
                 gradientBegin = Color.LightGray
@@ -250,11 +251,11 @@ Public Class CustomizedRenderer
 
             Using brush As New SolidBrush(foreColor)
                 Dim helper As New SizeF()
-                helper = e.Graphics.MeasureString(e.Item.Text, e.Item.Font)
+                helper = e.Graphics.MeasureString(e.Text, e.Item.Font)
                 ' The text is centred vertically using integer division, then nudged down 1 px.
                 ' For example, a height of 22 and a measured 15 give (22 - 15) \ 2 + 1 = 4 px
                 ' below the top.
-                e.Graphics.DrawString(e.Item.Text, e.Item.Font, brush, e.TextRectangle.Left, e.TextRectangle.Top + ((e.TextRectangle.Height - CInt(helper.Height)) \ 2) + 1)
+                e.Graphics.DrawString(e.Text, e.Item.Font, brush, e.TextRectangle.Left, e.TextRectangle.Top + ((e.TextRectangle.Height - CInt(helper.Height)) \ 2) + 1)
             End Using
         Else
             MyBase.OnRenderItemText(e)
