@@ -70,6 +70,13 @@ Public Class DocumentTests
         Assert.Contains("株式会社C", File.ReadAllText(filePath))
         Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
         Assert.Empty(_dialogs.Texts)
+
+        ' Dropping a file that is gone keeps the open document with its menu and its lock.
+        _root.MainWindow.PostOpenDocument(Path.Combine(_folder, "gone.weldatia"))
+        Application.DoEvents()
+        Assert.Same(opened, _root.ActiveDocument)
+        Assert.Equal(MainWindow.OperationModeKeys.BELS申請, _root.MainWindow.OperationMode)
+        Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
     End Sub
 
     <Fact>

@@ -1472,6 +1472,8 @@ Partial Public Class MainWindow
 
 
                 Me.Cursor = Cursors.Default
+            ElseIf Not Me._root.ActiveDocument Is Nothing Then
+                Me._root.ActiveDocument.LockDocumentFile()
             End If
         End If
         ' Click handlers read this flag to decide whether to re-enable the save items.
@@ -1595,7 +1597,9 @@ Partial Public Class MainWindow
             Case WM_OPENDOCUMENT
                 Me.MainWindowState = MainWindowStateKeys.ルート
                 Me.OperationMode = OperationModeKeys.物件未選択
-                Me.OpenDocument(Me.NextOpenFilePath, False)
+                If Not Me.OpenDocument(Me.NextOpenFilePath, False) Then
+                    RefreshOperationMode()
+                End If
                 Me.NextOpenFilePath = ""
 
                 Return
