@@ -159,7 +159,6 @@ Public Class OutputPDFWorkPage
             _outputPDFButton.Enabled = False
             _pdfTreeView.Enabled = False
         Else
-            _outputPDFButton.Enabled = True
             _pdfTreeView.Enabled = True
         End If
     End Sub
@@ -448,6 +447,7 @@ Public Class OutputPDFWorkPage
             End Try
 
         End If
+        sfd.Dispose()
 
     End Sub
     Private Function chkValues() As Boolean
