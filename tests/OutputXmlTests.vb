@@ -118,6 +118,12 @@ Public Class OutputXmlTests
         Find(Of Button)(page, "_outputXMLButton").PerformClick()
         Assert.Equal({"受付番号は8桁の数字を入力してください。"}, _dialogs.Texts)
 
+        ' A sign before seven digits is not eight digits either.
+        Find(Of TextBox)(page, "_receiptNumberTextBox").Text = "+1234567"
+        _dialogs.Expect(DialogResult.OK)
+        Find(Of Button)(page, "_outputXMLButton").PerformClick()
+        Assert.Equal({"受付番号は8桁の数字を入力してください。"}, _dialogs.Texts)
+
         Assert.False(File.Exists(outputPath))
         Assert.False(doc.Properties.IsDesignCreatedXML)
     End Sub

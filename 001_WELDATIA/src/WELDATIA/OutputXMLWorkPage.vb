@@ -53,6 +53,9 @@ Public Class OutputXMLWorkPage
         ' A receipt number of only spaces also falls back to the subject name.
         If applicationName.Trim.Length = 0 Then
             applicationName = _document.Properties.SubjectName
+            For Each invalidChar As Char In IO.Path.GetInvalidFileNameChars
+                applicationName = applicationName.Replace(invalidChar, "_"c)
+            Next
         End If
 
         'BELS用申請ファイル名に表示する受付番号を表示
@@ -224,7 +227,7 @@ Public Class OutputXMLWorkPage
             '数字にコンバートできない入力値ならエラー
             If ret Then
                 Dim number As Integer = 0
-                If Integer.TryParse(keyValue, number) Then
+                If Integer.TryParse(keyValue, Globalization.NumberStyles.AllowLeadingWhite Or Globalization.NumberStyles.AllowTrailingWhite, Globalization.CultureInfo.InvariantCulture, number) Then
                 Else
                     ret = False
                 End If
