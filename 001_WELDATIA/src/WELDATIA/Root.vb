@@ -147,6 +147,10 @@ Public Class Root
             _documents.Dispose()
             _documents = Nothing
         End If
+        If Not IsNothing(_commonDatas) Then
+            _commonDatas.Dispose()
+            _commonDatas = Nothing
+        End If
         If Not IsNothing(_appConfig) Then
             _appConfig.Dispose()
             _appConfig = Nothing
