@@ -216,7 +216,7 @@ Namespace WELDATIA
                             Case DocumentObjects.ApplicationDtStyle.新基準2
                                 suffix = "第四面P1_R5_09+80.xml"
                             Case DocumentObjects.ApplicationDtStyle.新制度2404
-                                If Application.ProductVersion > "1.0.0.30" Then
+                                If New System.Version(Application.ProductVersion) > New System.Version("1.0.0.30") Then
                                     suffix = "第四面P1_R8_05+80.xml"
                                 Else
                                     suffix = "第四面P1_R6_04+80.xml"
