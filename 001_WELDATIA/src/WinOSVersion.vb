@@ -102,7 +102,7 @@ Public Class WinOSVersion
                         Case 0
                             osName = "Windows 95"
                         Case 10
-                            If _osInfo.Version.Revision.ToString() = "2222A" Then
+                            If _osInfo.Version.Build = 2222 Then
                                 osName = "Windows 98 Second Edition"
                             Else
                                 osName = "Windows 98"
