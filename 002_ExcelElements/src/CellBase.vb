@@ -283,9 +283,8 @@ Public Class CellBase
         XmlTools.WriteAttribute(writer, "Text", Text)
         XmlTools.WriteAttribute(writer, "Orientation", Orientation)
 
-        ' FontFamily defaults to Nothing, so it has to be assigned by code, Import or LoadXml
-        ' before writing.
-        XmlTools.WriteAttribute(writer, "FontFamily", FontFamily.ToString())
+        ' FontFamily defaults to Nothing; an unassigned family is written as an empty string.
+        XmlTools.WriteAttribute(writer, "FontFamily", If(FontFamily Is Nothing, "", FontFamily.ToString()))
         XmlTools.WriteAttribute(writer, "FontSize", FontSize.ToString())
         XmlTools.WriteAttribute(writer, "FontBold", FontBold.ToString())
         XmlTools.WriteAttribute(writer, "FontItalic", FontItalic.ToString())
