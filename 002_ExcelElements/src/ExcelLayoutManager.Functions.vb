@@ -322,7 +322,7 @@ Partial Public Class ExcelLayoutManager
                         If cellKey > 0 Then
                             ' A key missing from the ID sheet creates no input cell. Its text,
                             ' "#n" included, falls through to the plain label path below.
-                            If Not cellKey = _endOfSheet AndAlso _idInformations.ContainsKey(cellKey) Then
+                            If Not cellKey = _endOfSheet AndAlso _idInformations.ContainsKey(cellKey) AndAlso Not _idInformations(cellKey).CellType = ExcelCellTypes.None Then
 
                                 'ID情報取得
                                 Dim idInfo As IdRowInformation = _idInformations(cellKey)
@@ -462,8 +462,8 @@ Partial Public Class ExcelLayoutManager
                             End If
 
                             newCell.FontFamily = New Windows.Media.FontFamily(CStr(rng.Font.Name))
-                            newCell.FontBold = CBool(rng.Font.Bold)
-                            newCell.FontItalic = CBool(rng.Font.Italic)
+                            newCell.FontBold = TypeOf rng.Font.Bold IsNot System.DBNull AndAlso CBool(rng.Font.Bold)
+                            newCell.FontItalic = TypeOf rng.Font.Italic IsNot System.DBNull AndAlso CBool(rng.Font.Italic)
                             If TypeOf rng.Font.Size IsNot System.DBNull Then
                                 newCell.FontSize = CDbl(rng.Font.Size)
                             Else
@@ -1031,7 +1031,7 @@ Partial Public Class ExcelLayoutManager
             End If
         End If
 
-        Return True
+        Return errorType = OpenErrorTypes.Success
     End Function
 
     ''' <summary>
@@ -1287,11 +1287,15 @@ Partial Public Class ExcelLayoutManager
 
         Dim result As Boolean = True
 
-        ' Exceptions inside the data part are caught in SaveDocumentXmlOfData. Only failures from
-        ' creating, ending or closing the writer reach SaveDocument.
+        ' Failures from creating, writing, ending or closing the writer reach SaveDocument. Once
+        ' created, the writer is closed on every path.
         Dim writer As XmlWriter = Me.SaveDocumentXmlOfWriteStart(filePath)
-        Me.SaveDocumentXmlOfData(writer, xmlArgs)
-        Me.SaveDocumentXmlOfWriteEnd(writer)
+        Try
+            Me.SaveDocumentXmlOfData(writer, xmlArgs)
+            Me.SaveDocumentXmlOfWriteEnd(writer)
+        Finally
+            writer.Close()
+        End Try
     End Sub
 
     Protected Function SaveDocumentXmlOfWriteStart(filePath As String) As XmlWriter
@@ -1373,6 +1377,7 @@ Partial Public Class ExcelLayoutManager
 
         Catch ex As Exception
             result = False
+            Throw
 
         End Try
     End Sub
