@@ -113,14 +113,16 @@ Public Class IntKeyServer
 
     ''' <summary> 新しい キー を生成します </summary>
     Public Function Create() As IntKey
-        ' With no ranges the minimum is returned. Otherwise, if the minimum is not below the
-        ' first range, the key just after that range is used: [1,3],[7,9] gives 4 and the
+        ' With no ranges the minimum is returned. Otherwise, if the minimum is in use, the
+        ' key just after the range holding it is used: [1,3],[7,9] gives 4 and the
         ' first range becomes [1,4]; [1,5],[7,9] gives 6 and merges into [1,9].
         Dim newKey As IntKey = _minimumKey
         If _keyRengeList.Count <> 0 Then
-            If newKey.Value >= _keyRengeList(0).BeginValue Then
-                newKey = New IntKey(_keyRengeList(0).EndValue + 1)
-            End If
+            For Each range As KeyRange In _keyRengeList
+                If range.Contains(newKey) Then
+                    newKey = New IntKey(range.EndValue + 1)
+                End If
+            Next
         End If
         Add(newKey)
         Return newKey
