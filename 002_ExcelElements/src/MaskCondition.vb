@@ -58,12 +58,14 @@ Public Class MaskCondition
                     Dim BaseValueDecimal As Decimal = 0
                     ' Parsing uses the current culture, so the decimal separator in stored
                     ' values must match it.
+                    If Me.DataValue Is Nothing Then Exit Select
                     If Not Decimal.TryParse(DataValue.ToString, BaseValueDecimal) Then Exit Select
 
                     '--------------------------------
                     ' 比較条件
                     '--------------------------------
                     Dim TragetValueDecimal As Decimal = 0
+                    Dim isFirstValue As Boolean = True
 
                     For Each value In Values
 
@@ -89,8 +91,9 @@ Public Class MaskCondition
                         End If
 
                         '比較結果のマージ
-                        If value Is Values.First Then
+                        If isFirstValue Then
                             result = compResult
+                            isFirstValue = False
                         Else
                             If Me.ValuesLogicCondition = ExcelElements.LogicConditions.AND Then
                                 result = result And compResult
@@ -108,6 +111,7 @@ Public Class MaskCondition
                     ' The String and Boolean branches return False when DataValue is Nothing.
                     Dim BaseValueString As String = Me.DataValue.ToString
                     Dim TragetValueString As String = ""
+                    Dim isFirstValue As Boolean = True
 
                     For Each value In Values
 
@@ -132,8 +136,9 @@ Public Class MaskCondition
                         End Select
 
                         '比較結果のマージ
-                        If value Is Values.First Then
+                        If isFirstValue Then
                             result = compResult
+                            isFirstValue = False
                         Else
                             If Me.ValuesLogicCondition = ExcelElements.LogicConditions.AND Then
                                 result = result And compResult
@@ -147,6 +152,7 @@ Public Class MaskCondition
                     If Me.DataValue Is Nothing Then Exit Select
                     Dim BaseValueBool As Boolean = False
                     Dim TragetValueBool As Boolean = False
+                    Dim isFirstValue As Boolean = True
 
                     Dim BaseValueString As String = Me.DataValue.ToString
                     ' Blank data is read as False, matching the default RefreshData sets.
@@ -176,8 +182,9 @@ Public Class MaskCondition
                         End Select
 
                         '比較結果のマージ
-                        If value Is Values.First Then
+                        If isFirstValue Then
                             result = compResult
+                            isFirstValue = False
                         Else
                             If Me.ValuesLogicCondition = ExcelElements.LogicConditions.AND Then
                                 result = result And compResult
