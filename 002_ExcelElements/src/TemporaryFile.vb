@@ -134,7 +134,7 @@ Public Class TemporaryFile
         ' of it.
         Dim prefix As String = System.IO.Path.GetFileNameWithoutExtension( _
             System.IO.Path.GetRandomFileName())
-        If 0 < namePrefix.Length Then prefix = namePrefix & prefix
+        If namePrefix IsNot Nothing AndAlso 0 < namePrefix.Length Then prefix = namePrefix & prefix
 
         Do
             ' The first try has no number, and later tries add the counter. For example,
@@ -183,7 +183,7 @@ Public Class TemporaryFile
         Do
             ' Without a prefix, each try uses a fresh random name. With a prefix, the names
             ' are prefix, prefix2, prefix3 and so on.
-            If namePrefix.Length = 0 Then
+            If namePrefix Is Nothing OrElse namePrefix.Length = 0 Then
                 fileName = System.IO.Path.GetFileNameWithoutExtension( _
                     System.IO.Path.GetRandomFileName())
             Else
