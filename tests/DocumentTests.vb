@@ -48,6 +48,7 @@ Public Class DocumentTests
         doc.Close(False)
 
         ' The way the open command, a recent-files item, a dropped file and the command line open it.
+        Dim temporaryFiles = Directory.GetFiles(Path.GetTempPath(), "*.tmp")
         Assert.True(_root.MainWindow.OpenDocument(filePath, False))
         Dim opened = _root.ActiveDocument
         Assert.NotSame(doc, opened)
@@ -70,6 +71,8 @@ Public Class DocumentTests
         Assert.Contains("株式会社C", File.ReadAllText(filePath))
         Assert.Throws(Of IOException)(Function() File.OpenWrite(filePath))
         Assert.Empty(_dialogs.Texts)
+        ' The temporary copies made to open, save and compare are gone.
+        Assert.Equal(temporaryFiles, Directory.GetFiles(Path.GetTempPath(), "*.tmp"))
 
         ' Dropping a file that is gone keeps the open document with its menu and its lock.
         _root.MainWindow.PostOpenDocument(Path.Combine(_folder, "gone.weldatia"))

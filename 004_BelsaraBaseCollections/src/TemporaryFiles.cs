@@ -74,6 +74,15 @@ namespace Belsara.BaseCollections
             return returnItem;
         }
 
+        /// <summary>
+        /// Removing an entry also deletes its file or folder.
+        /// </summary>
+        public override bool Remove(TemporaryFile item)
+        {
+            item.Dispose();
+            return base.Remove(item);
+        }
+
         protected override void Dispose(bool disposing)
         {
             // Each item deletes its file or folder when it is disposed.
