@@ -187,4 +187,24 @@ Public Class ImportTests
         Assert.Equal("そのまま", Doc.Properties.SubjectName)
         Assert.Equal("77", Overview(DocumentOverviewKeys.延べ面積))
     End Sub
+
+    <Fact>
+    Public Sub DamagedFileIsReportedByEachImportAndLeavesDocument()
+        Doc.Properties.SubjectName = "そのまま"
+        Dim commands As CommandObjects.Command() = {_root.Commands.Reference, _root.Commands.IndependentReference, _root.Commands.LongReference, _root.Commands.ERIENE}
+        Dim extensions = {".erirct", ".xml", ".xml", ".eriene"}
+        For index = 0 To commands.Length - 1
+            Dim filePath = Path.Combine(_root.Folder, "damaged" & index & extensions(index))
+            File.WriteAllText(filePath, "<物件名>壊れた")
+            ' The confirmation is answered OK, the file is picked in the file dialog, and the report
+            ' of the damaged file is closed.
+            Dim shown = DialogAnswerer.Answering(AddressOf commands(index).Click, DialogResult.OK,
+                                                 Sub(dialog)
+                                                     dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = filePath
+                                                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick()
+                                                 End Sub)
+            Assert.Equal(2, shown.Count)
+            Assert.Equal("そのまま", Doc.Properties.SubjectName)
+        Next
+    End Sub
 End Class

@@ -115,10 +115,14 @@ Namespace CommandObjects
                 ' Setting the resolver to Nothing stops Load from fetching any external DTD or
                 ' entity that the file refers to, so only the picked file itself is read.
                 xmlDoc.XmlResolver = Nothing
-                ' A file that is not well-formed XML makes Load throw XmlException. That exception
-                ' is not caught here, so it leaves Click before anything in the document has been
-                ' cleared.
-                xmlDoc.Load(fileName)
+                ' A file that is not well-formed XML is reported before anything in the document
+                ' has been cleared.
+                Try
+                    xmlDoc.Load(fileName)
+                Catch ex As XmlException
+                    MessageBox.Show(Root.MainWindow, ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return
+                End Try
 
                 ' canImport runs before clearCommon. A file that fails any check therefore leaves
                 ' the open document exactly as it was, and the user sees only the first failing

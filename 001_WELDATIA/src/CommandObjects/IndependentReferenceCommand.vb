@@ -102,10 +102,14 @@ Namespace CommandObjects
             ' entities that the chosen file refers to. Any content that would need such a resolver
             ' is not pulled in from outside the file.
             xmlDocument.XmlResolver = Nothing
-            ' Load throws if the file is not well-formed XML or cannot be read. Nothing here
-            ' catches that, so the exception leaves Click before clearCommon runs and the current
-            ' document keeps its data.
-            xmlDocument.Load(filename)
+            ' A file that is not well-formed XML is reported before clearCommon runs, so the
+            ' current document keeps its data.
+            Try
+                xmlDocument.Load(filename)
+            Catch ex As XmlException
+                MessageBox.Show(Root.MainWindow, ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return
+            End Try
             Dim rootNode As XmlElement = xmlDocument.DocumentElement
 
             ' 読込み可能なデータかチェック

@@ -89,9 +89,14 @@ Namespace CommandObjects
             ' With no resolver, DTDs and external entities referenced by the file are not fetched
             ' while loading.
             xmlDoc.XmlResolver = Nothing
-            ' An unreadable or malformed file makes Load throw before anything in the document has
-            ' been cleared.
-            xmlDoc.Load(wrkFilename)
+            ' An unreadable file makes Load throw, and a malformed one is reported, before anything
+            ' in the document has been cleared.
+            Try
+                xmlDoc.Load(wrkFilename)
+            Catch ex As System.Xml.XmlException
+                MessageBox.Show(Root.MainWindow, ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return
+            End Try
 
             'XMLドキュメントのルート要素を取得
             Dim rootElement As System.Xml.XmlElement = xmlDoc.DocumentElement
