@@ -11,7 +11,7 @@ Partial Class AboutPersonsWorkPage
         Me.txtKenComp_K_4.Name = "txtKenComp_K_4"
         Me.txtKenComp_K_4.Size = New System.Drawing.Size(495, 19)
         Me.txtKenComp_K_4.TabIndex = 0
-        Me.txtKenComp_K_4.Visible = False
+        Me.txtKenComp_K_4.Visible = True
         Me.btnKenClear4.Location = New System.Drawing.Point(622, 47)
         Me.btnKenClear4.Name = "btnKenClear4"
         Me.btnKenClear4.Size = New System.Drawing.Size(75, 23)
