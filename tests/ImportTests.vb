@@ -189,6 +189,33 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub FilesWithoutTheirOptionalPartsAreImported()
+        ' No 第一面, an extra owner whose entry stops after the kana, and no 建築物の高さ等.
+        Dim xml = "<確認申請><基本情報><物件名>確認物件2</物件名></基本情報><確認申請書_建築物>" &
+            "<第二面><建築主/><代理者/><設計者/><工事監理者/><工事施工者/>" &
+            "<その他の建築主><建築主1><番号>1</番号><!-- 任意 --><会社名のフリガナ>ヌシイチ</会社名のフリガナ></建築主1></その他の建築主></第二面>" &
+            "<第三面><工事完了予定年月日/><地名地番/><住居表示/><主要用途/><延べ面積/></第三面></確認申請書_建築物></確認申請>"
+        Assert.Empty(DialogAnswerer.Answering(Sub() Assert.True(Import(_root.Commands.Reference, "e.erirct", xml)), DialogResult.OK))
+        Assert.Equal("確認物件2", Doc.Properties.SubjectName)
+        Assert.Equal("ヌシイチ", Summary(DocumentApplicationSummaryKeys.設計_建築主1_会社名カナ))
+        Assert.Equal("", Summary(DocumentApplicationSummaryKeys.設計_建築主1_会社名))
+
+        ' No shinseisya.
+        xml = "<kodate><basic_info><t_name>戸建物件2</t_name></basic_info><shinsei_gaiyou><kenchikunushi><kaisya_kana>ヌシ</kaisya_kana><name>建築主</name></kenchikunushi></shinsei_gaiyou>" &
+            "<kenchiku><chimei_chiban><address1>大阪府</address1></chimei_chiban><kuiki/><nobe_m>98.7</nobe_m></kenchiku><onnetsu><kubun>6</kubun></onnetsu></kodate>"
+        Assert.Empty(DialogAnswerer.Answering(Sub() Assert.True(Import(_root.Commands.IndependentReference, "f.xml", xml)), DialogResult.OK))
+        Assert.Equal("戸建物件2", Doc.Properties.SubjectName)
+        Assert.Equal("建築主", Summary(DocumentApplicationSummaryKeys.設計_建築主_氏名))
+
+        ' No 第一面, and a 第三面 without 建築物の階数 and 構造.
+        xml = "<省エネ><基本情報><物件名>省エネ物件2</物件名><申請書種別>1</申請書種別></基本情報><計画書>" &
+            "<第三面><地名地番><市区郡>札幌市</市区郡></地名地番><敷地面積/><建築面積/><延べ面積/><該当する地域の区分>2</該当する地域の区分></第三面></計画書></省エネ>"
+        Assert.Empty(DialogAnswerer.Answering(Sub() Assert.True(Import(_root.Commands.ERIENE, "g.eriene", xml)), DialogResult.OK))
+        Assert.Equal("省エネ物件2", Doc.Properties.SubjectName)
+        Assert.Equal("2地域", Overview(DocumentOverviewKeys.温熱環境地域区分))
+    End Sub
+
+    <Fact>
     Public Sub DamagedFileIsReportedByEachImportAndLeavesDocument()
         Doc.Properties.SubjectName = "そのまま"
         Dim commands As CommandObjects.Command() = {_root.Commands.Reference, _root.Commands.IndependentReference, _root.Commands.LongReference, _root.Commands.ERIENE}
