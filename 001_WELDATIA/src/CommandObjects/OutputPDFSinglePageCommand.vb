@@ -193,6 +193,7 @@ Public Class OutputPDFSinglePageCommand
 
 
         End If
+        sfd.Dispose()
     End Sub
 
 End Class
