@@ -301,17 +301,17 @@ Namespace DocumentObjects
                 End Try
             End If
             Dim fileDataInfo As New FileTypeInfo
+            Dim referFlag As Boolean = (System.IO.Path.GetExtension(filePath) = ".xml")
             If returnType = OpenErrorType.Success Then
                 'ファイルの種類
                 ' An imported application .xml carries no DataID or DataVersion, so only other
                 ' files are refused when they lack them.
                 If Not GetFileDataInfo(xmlDocument, fileDataInfo) Then
-                    If System.IO.Path.GetExtension(filePath) <> ".xml" Then returnType = OpenErrorType.FileTypeError
+                    If Not referFlag Then returnType = OpenErrorType.FileTypeError
                 End If
                 '
             End If
             'ファイルタイプチェック
-            Dim referFlag As Boolean = (System.IO.Path.GetExtension(filePath) = ".xml")
             If Not referFlag Then
                 '
                 '旧Revision.
