@@ -52,10 +52,7 @@ Public Class OutputXMLWorkPage
         Dim applicationName As String = _root.ActiveDocument.Properties.DesignReceiptNumber
         ' A receipt number of only spaces also falls back to the subject name.
         If applicationName.Trim.Length = 0 Then
-            applicationName = _document.Properties.SubjectName
-            For Each invalidChar As Char In IO.Path.GetInvalidFileNameChars
-                applicationName = applicationName.Replace(invalidChar, "_"c)
-            Next
+            applicationName = Belsara.Utilitys.TextTools.GetValidateFileName(_document.Properties.SubjectName)
         End If
 
         'BELS用申請ファイル名に表示する受付番号を表示
