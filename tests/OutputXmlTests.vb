@@ -139,6 +139,14 @@ Public Class OutputXmlTests
         Dim lines = _dialogs.Texts.Single().Split({vbCrLf}, StringSplitOptions.None)
         Assert.Contains("申請日が2024年4月1日より前の日付になっています。", lines(0))
         Assert.Contains("不動産IDの記載が異常です。", lines(1))
+
+        ' An application date that is not a date stops the check, and the user is told why.
+        doc.TemplateDesign.SetValue(DocumentDesignKeys.第一面一名_申請日, "未定")
+        doc.TemplateDesign.SetValue(DocumentDesignKeys.第三面_不動産ID不動産番号13桁, "")
+        _dialogs.Expect(DialogResult.OK)
+        page = ShowPage(WorkPageKeys.申請ファイル作成)
+        Assert.False(Find(Of Button)(page, "_outputXMLButton").Enabled)
+        Assert.Contains("未定", _dialogs.Texts.Single())
     End Sub
 
     <Fact>

@@ -31,7 +31,7 @@ Public Class clsValueCheck
                 wCheck = _root.ActiveDocument.TemplateDesign.GetValue(DocumentDesignKeys.第一面一名_申請日)
                 If wCheck.Length > 0 Then
                     ' CDate throws on text that is not a date, which jumps to the Catch and
-                    ' returns False before any later check runs.
+                    ' returns False with the exception's message before any later check runs.
                     If CDate(wCheck) < CDate("2024/04/01") Then
                         strMsg = "・申請書第一面　申請日が2024年4月1日より前の日付になっています。申請日を確認してください"
                     End If
@@ -342,12 +342,13 @@ Public Class clsValueCheck
             bRes = If(strMsg.Length = 0, True, False)
 
         Catch ex As Exception
-            ' Messages collected before the exception are still shown by the Finally block.
+            ' The exception's message is added to those collected before it, and the Finally
+            ' block shows them all.
+            strMsg = If(strMsg.Length > 0, strMsg & vbCrLf, strMsg) & ex.Message
             bRes = False
         Finally
             If strMsg.Length > 0 Then
-                ' The warning is shown only when there is at least one message. An exception
-                ' thrown before any message was collected returns False silently.
+                ' The warning is shown only when there is at least one message.
                 MessageBox.Show(strMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         End Try
