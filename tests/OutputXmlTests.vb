@@ -151,13 +151,25 @@ Public Class OutputXmlTests
 
     <Fact>
     Public Sub ChangeApplicationIsMadeAndOpenedInChangeMode()
-        OpenTestDocument(True)
+        Dim doc = OpenTestDocument(True)
         Dim page = ShowPage(WorkPageKeys.変更設計の開始)
+        ' The page's form being activated leaves the hidden next-change option unchecked.
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, {EventArgs.Empty})
         Dim newPath = Path.Combine(_folder, "物件A_変更BELS_1.weldatia")
         Assert.Equal(newPath, Find(Of TextBox)(page, "_fileNameTextBox").Text)
 
-        ' Yes to saving the changes the pages stored, then Yes to starting the change.
-        _dialogs.Expect(DialogResult.Yes, DialogResult.Yes)
+        ' Yes to saving the changes the pages stored and to starting the change, then No to
+        ' overwriting a file of that name: the open document is left as it was.
+        File.WriteAllText(newPath, "")
+        Find(Of TextBox)(page, "_summary1").Text = "変更の概要"
+        _dialogs.Expect(DialogResult.Yes, DialogResult.Yes, DialogResult.No)
+        Find(Of Button)(page, "_startModifyButton").PerformClick()
+        Assert.Contains("上書きしますか?", _dialogs.Texts.Last())
+        Assert.False(doc.Properties.IsModifiedBELS)
+        Assert.True(doc.Saved)
+        File.Delete(newPath)
+
+        _dialogs.Expect(DialogResult.Yes)
         Find(Of Button)(page, "_startModifyButton").PerformClick()
         ' The new file is opened by the message posted to the main window, after the click has returned.
         Assert.Null(_root.ActiveDocument)

@@ -257,8 +257,8 @@ Partial Public Class StartModifyWorkPage
     Private Sub StartModifyWorkPage_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles MyBase.Activated
 
-        ' The next-change option is checked every time the page is activated.
-        Me._aboutNew.Checked = True
+        ' The next-change option is checked every time the page is activated, while it is shown.
+        If Me._aboutNew.Visible Then Me._aboutNew.Checked = True
     End Sub
 
     Private Sub _browsButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -326,22 +326,22 @@ Partial Public Class StartModifyWorkPage
             Exit Sub
         End If
 
-        ' ドキュメントの変更情報を更新
-        Me.StoreDocumentOnSubmit()
-
-        ' 変更申請済み
-        Me._root.ActiveDocument.Properties.IsModifiedBELS = Not Me._root.ActiveDocument.Properties.IsModifiedBELS
-
         ' 変更後に入力したファイル名を使用
         Dim newFilePath As String = Me._fileNameTextBox.Text
-        ' The summary values and the IsModifiedBELS flag are already written by this point, so
-        ' answering No here leaves them changed on the open document.
+        ' This is asked before the summary values and the IsModifiedBELS flag are written, so
+        ' answering No leaves the open document as it was.
         If IO.File.Exists(newFilePath) Then
             aboutNewMsg = newFilePath & vbCrLf & vbCrLf & "は既に存在しています。" & vbCrLf & "上書きしますか?"
             If MessageBox.Show(aboutNewMsg, Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
                 Exit Sub
             End If
         End If
+
+        ' ドキュメントの変更情報を更新
+        Me.StoreDocumentOnSubmit()
+
+        ' 変更申請済み
+        Me._root.ActiveDocument.Properties.IsModifiedBELS = True
 
         Me._root.MainWindow.PostOpenDocument(newFilePath)
         Me._root.ActiveDocument.ConvertModifyDocument(modeText)
