@@ -540,8 +540,10 @@ Namespace ExcelToWPF
 
             Dim tempItem As New ExcelElements.LabelCell
             tempItem.Import(item)
-            ' The date is printed one column to the right of the picker's own cell.
+            ' The date is printed one column to the right of the picker's own cell. A picker of
+            ' one column gets that next column.
             tempItem.Col += 1
+            tempItem.Col2 = Math.Max(tempItem.Col, tempItem.Col2)
             ' This is the blank template printed when no value is stored. The full-width spaces
             ' hold the places of the year, month and day.
             tempItem.Text = "　　 年　　月　　日"
@@ -597,7 +599,7 @@ Namespace ExcelToWPF
                         End If
                     End If
                 End If
-                If Not IsNothing(datValue) Then
+                If datValue <> Nothing Then
                     ' PadLeft(2) keeps the columns aligned, so 3 becomes " 3" and 12 stays "12".
                     monthText = datValue.Month.ToString().PadLeft(2)
                     dayText = datValue.Day.ToString().PadLeft(2)
@@ -756,6 +758,7 @@ Namespace ExcelToWPF
                 Dim tempItem As New ExcelElements.LabelCell
                 tempItem.Import(item)
                 tempItem.Col += 1
+                tempItem.Col2 = Math.Max(tempItem.Col, tempItem.Col2)
                 tempItem.AlignHorizontal = ExcelHorizontalAlignTypes.Left  '左寄せで印字します
                 tempItem.AlignVertical = ExcelVerticalAlignTypes.Top
                 PDF_DrawLabel(tempItem, margin, offset)
@@ -805,15 +808,16 @@ Namespace ExcelToWPF
                 Dim peekText As String = ""
                 ' The text is wrapped by growing a prefix one character at a time. Once the prefix
                 ' width plus half the font size passes the cell width, the last prefix that fitted
-                ' becomes a row. The loop stops two characters short of the end, and the block
-                ' after it places the remainder.
+                ' becomes a row, which holds at least one character. The loop stops two characters
+                ' short of the end, and the block after it places the remainder.
                 While checkText < (haystack.Length - 1)
                     Dim checkTarget = haystack.Substring(0, checkText)
                     Dim checkWidth As Single = font.GetWidthPoint(checkTarget, fontSize)
-                    If (checkWidth + fontSize / 2) > rect.Width Then
+                    If (checkWidth + fontSize / 2) > rect.Width AndAlso checkText > 1 Then
                         textRows.Add(peekText)
                         haystack = haystack.Substring(peekText.Length)
                         checkText = 1
+                        peekText = ""
                         Continue While
                     End If
                     Dim targetChar As String = checkTarget.Substring(checkText - 1, 1)
@@ -822,6 +826,7 @@ Namespace ExcelToWPF
                         textRows.Add(peekText)
                         haystack = haystack.Substring(peekText.Length + 1)
                         checkText = 1
+                        peekText = ""
                         Continue While
                     End If
                     peekText = checkTarget
@@ -992,7 +997,7 @@ Namespace ExcelToWPF
             While checkText < (haystack.Length - 1)
                 Dim checkTarget = haystack.Substring(0, checkText)
                 Dim checkWidth As Single = font.GetWidthPoint(checkTarget, fontSize)
-                If (checkWidth + fontSize / 2) > rect.Width Then
+                If (checkWidth + fontSize / 2) > rect.Width AndAlso checkText > 1 Then
                     textRows.Add(peekText)
                     haystack = haystack.Substring(peekText.Length)
                     checkText = 1
@@ -1053,8 +1058,8 @@ Namespace ExcelToWPF
             Dim font As BaseFont = BaseFont.CreateFont(fontName, BaseFont.IDENTITY_H, BaseFont.EMBEDDED)
 
             ' The user-defined-character font is loaded from the path copied in the constructor.
-            ' If no copy was made, that path is empty.
-            Dim externalCharacterFont As BaseFont = BaseFont.CreateFont(_externalCharacterFontFilePath, BaseFont.IDENTITY_H, BaseFont.EMBEDDED)
+            ' If no copy was made, that path is empty and the cell font is used instead.
+            Dim externalCharacterFont As BaseFont = If(_externalCharacterFontFilePath.Length = 0, font, BaseFont.CreateFont(_externalCharacterFontFilePath, BaseFont.IDENTITY_H, BaseFont.EMBEDDED))
             '文字を描画
             Dim fontSize As Single = CSng(item.FontSize * FontRatio)  'プリンタ用フォントでエミュレーションする場合
             Dim text As String = item.Text
@@ -1075,7 +1080,7 @@ Namespace ExcelToWPF
                 While checkText < (haystack.Length - 1)
                     Dim checkTarget = haystack.Substring(0, checkText)
                     Dim checkWidth As Single = font.GetWidthPoint(checkTarget, fontSize)
-                    If (checkWidth + fontSize / 2) > rect.Width Then
+                    If (checkWidth + fontSize / 2) > rect.Width AndAlso checkText > 1 Then
                         textRows.Add(peekText)
                         haystack = haystack.Substring(peekText.Length)
                         checkText = 1
@@ -1118,7 +1123,7 @@ Namespace ExcelToWPF
                 Dim lastLeftPos As Single = CSng(lastTopPos.X)
                 Select Case item.AlignHorizontal
                     Case ExcelHorizontalAlignTypes.Center
-                        lastLeftPos -= textRowWidth / 2
+                        lastLeftPos = CSng(rect.Left + rect.Width / 2 + offset.X - textRowWidth / 2)
                     Case ExcelHorizontalAlignTypes.Right
                         lastLeftPos = CSng(rect.Right + offset.X - leftMargin - textRowWidth)
                 End Select
@@ -1437,7 +1442,7 @@ Namespace ExcelToWPF
 
         ''' <summary>
         ''' The result has the "path,index" form that iTextSharp uses to pick one face out of a .ttc
-        ''' collection. Any name not listed shows a message and produces a path with no file name.
+        ''' collection. Any name not listed shows a message and gets the path of DefaultFontFamily.
         ''' </summary>
         Protected Function GetFontPath(ByVal fontName As String) As String
             Dim result As String = ""
@@ -1462,6 +1467,7 @@ Namespace ExcelToWPF
 
                 Case Else
                     System.Windows.MessageBox.Show("フォント " & fontName & " には対応できません")
+                    Return GetFontPath(DefaultFontFamily)
             End Select
             Dim spath As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
             result = System.IO.Path.Combine(spath, fileName) & "," & fontNumber.ToString()
