@@ -1083,11 +1083,12 @@ Partial Public Class WorkPageWindow
         ctrl.TextAlignment = textAlign
         ctrl.VerticalAlignment = vAlign
 
-        If item.Text.IndexOf("http") > -1 Then
-            ' NavigateUri takes the whole cell text, so once the text contains "http" it must be
-            ' an absolute URI; the Uri constructor throws otherwise.
+        Dim linkUri As Uri = Nothing
+        If item.Text.IndexOf("http") > -1 AndAlso Uri.TryCreate(item.Text, UriKind.Absolute, linkUri) Then
+            ' NavigateUri takes the whole cell text, so the text becomes a link only when it
+            ' contains "http" and is an absolute URI; any other text is shown as it is.
             Dim link As New System.Windows.Documents.Hyperlink With {
-                .NavigateUri = New Uri(item.Text)
+                .NavigateUri = linkUri
             }
             AddHandler link.RequestNavigate, AddressOf Me.RequestNavigate
 
