@@ -24,6 +24,11 @@ Public Class ExcelLateBindingTests
                         Assert.Equal(14.0, font.Size)
                         Assert.Equal(XL.XlLineStyle.xlContinuous, borders(XL.XlBordersIndex.xlEdgeBottom).LineStyle)
                     End Using
+                    ' Add hands back the new condition itself.
+                    Using b1 As XL.Range = sheet.Cells(1, 2), conditions As XL.FormatConditions = b1.FormatConditions(),
+                          condition As XL.FormatCondition = conditions.Add(XL.FormatConditions.XlFormatConditionTypeEnum.xlCellValue, XL.FormatConditions.XlFormatConditionOperatorEnum.xlLess, "100", Nothing)
+                        Assert.Equal("100", condition.Formula1)
+                    End Using
                     book.SaveAs(path)
                 End Using
 

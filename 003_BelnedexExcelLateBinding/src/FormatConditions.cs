@@ -126,7 +126,7 @@ namespace Belnedex.ExcelLateBinding
         /// <summary>
         /// 条件式を追加する
         /// </summary>
-        public FormatConditions Add(
+        public FormatCondition Add(
             FormatConditions.XlFormatConditionTypeEnum XlType,
             FormatConditions.XlFormatConditionOperatorEnum xlCalc,
             object Formula1, object Formula2)
@@ -140,9 +140,8 @@ namespace Belnedex.ExcelLateBinding
                 null,
                 _excelObject,
                 paramArray);
-            // Wraps the newly added single condition in a FormatConditions, so the result exposes
-            // the collection members, not FormatCondition's.
-            return new FormatConditions(fc);
+            // Excel returns the newly added single condition.
+            return new FormatCondition(fc);
         }//Add
 
         /// <summary>

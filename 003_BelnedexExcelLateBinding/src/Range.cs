@@ -406,14 +406,15 @@ namespace Belnedex.ExcelLateBinding
         /// 値が、設定した列幅で折り返して表示されているかどうかを示す値。
         ///  nullは混在状態
         /// </summary>
-        public bool WrapText
+        public bool? WrapText
         {
             get
             {
                 object wrapText = _excelObject.GetType().InvokeMember("WrapText",
                         System.Reflection.BindingFlags.GetProperty, null, _excelObject, null);
 
-                return Convert.ToBoolean(wrapText);
+                // Excel answers Null (DBNull here) when the cells differ.
+                return wrapText is DBNull ? (bool?)null : Convert.ToBoolean(wrapText);
             }
             set
             {
@@ -447,14 +448,14 @@ namespace Belnedex.ExcelLateBinding
         /// マージセルかどうかを示す値。
         ///  nullは混在状態
         /// </summary>
-        public bool MergeCells
+        public bool? MergeCells
         {
             get
             {
                 object mergeCells = _excelObject.GetType().InvokeMember("MergeCells",
                         System.Reflection.BindingFlags.GetProperty, null, _excelObject, null);
 
-                return Convert.ToBoolean(mergeCells);
+                return mergeCells is DBNull ? (bool?)null : Convert.ToBoolean(mergeCells);
             }
             set
             {
